@@ -52,7 +52,7 @@ Partial Public Class Form14
         pi.SetValue(tabb, setting, Nothing)
     End Sub
 
-    Private Sub Form14_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form14_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any failure jumps to the log call and ends the load, so the remaining controls keep
         ' their default buffering.
         On Error GoTo err
@@ -68,7 +68,7 @@ err:
         Main.ErrLog(Err.Description, "Form14_Load")
     End Sub
 
-    Private Sub TabControl1_Selected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlEventArgs)
+    Private Sub TabControl1_Selected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles TabControl1.Selected
         If e.TabPageIndex = 0 Then
             ' Both the English and Polish labels of the root node are checked, because the tree
             ' text follows the selected language.
@@ -356,5 +356,8 @@ err:
         Exit Sub
 err:
         Main.ErrLog(Err.Description, "LoadAllAttachemnts")
+    End Sub
+
+    Public Sub ZaladujDane(ByVal Data As String, ByVal Operacja As String)
     End Sub
 End Class

@@ -14,6 +14,15 @@ Partial Public Class Form4
     Private DeleteCell(,) As Object
     Public TabUndo() As Object
 
+    Public Sub New()
+        InitializeComponent()
+        ' Row 1 of DeleteCell is the restore slot: value, row, column. TabUndo holds a removed
+        ' row's 22 cells, then its index (23), kind (24) and colour (25); TabWytnij a cut row.
+        ReDim DeleteCell(1, 2)
+        ReDim TabUndo(25)
+        ReDim TabWytnij(21)
+    End Sub
+
     Public Sub DoubleBufferedd(ByVal dgv As System.Windows.Forms.DataGridView, ByVal setting As Boolean)
         Dim dgvType As Type = dgv.[GetType]()
         ' DoubleBuffered is a protected property of Control, so it can only be set through

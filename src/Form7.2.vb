@@ -30,7 +30,7 @@ Partial Class Form7
     Friend WithEvents CheckBox16 As System.Windows.Forms.CheckBox
     Friend WithEvents TextBox23 As System.Windows.Forms.TextBox
 
-    Private Sub TabControl1_Selecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs)
+    Private Sub TabControl1_Selecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles TabControl1.Selecting
         Dim wyswietlGlowneUzytk As Boolean
         Dim Form7 As Form7 = CType(Application.OpenForms("Form7"), Form7)
         ' CheckBox3 holds the DyskLocal setting; in that mode tab 2, the users tab, is refused

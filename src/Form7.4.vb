@@ -8,7 +8,12 @@ Partial Public Class Form7
     Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
     Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
 
-    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    ''' <summary>
+    ''' Activation tries made with Button13.
+    ''' </summary>
+    Public IleProb As Integer
+
+    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
 
         ' A cleared selection has SelectedIndex -1 and is never checked.
         If ComboBox3.SelectedIndex <> -1 Then
@@ -41,7 +46,7 @@ Partial Public Class Form7
     End Sub
 
 
-    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
 
         If ComboBox4.SelectedIndex <> -1 Then
 
@@ -68,7 +73,7 @@ Partial Public Class Form7
     End Sub
 
 
-    Private Sub Button16_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button16_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button16.Click
         TextBox18.ForeColor = Color.Black
         TextBox18.Enabled = True
         ' A null character as PasswordChar turns masking off, so the password shows as plain text.

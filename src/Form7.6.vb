@@ -45,7 +45,7 @@ ErrorHandler:
     ''' Each checkbox toggles a label, its input and one DataGridView3 column on Form14 together:
     ''' CheckBox13 uses column 1, CheckBox14 column 5 and CheckBox15 column 4.
     ''' </summary>
-    Private Sub CheckBox13_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox13_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox13.CheckedChanged
         If CheckBox13.Checked = True Then
             Form14.Label5.Visible = True
             Form14.ComboBox1.Visible = True
@@ -57,7 +57,7 @@ ErrorHandler:
         End If
     End Sub
 
-    Private Sub CheckBox14_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox14_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox14.CheckedChanged
         If CheckBox14.Checked = True Then
             Form14.Label7.Visible = True
             Form14.TextBox2.Visible = True
@@ -68,7 +68,7 @@ ErrorHandler:
             Form14.DataGridView3.Columns(5).Visible = False
         End If
     End Sub
-    Private Sub CheckBox15_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox15_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox15.CheckedChanged
         If CheckBox15.Checked = True Then
             Form14.Label11.Visible = True
             Form14.CheckBox1.Visible = True
@@ -84,7 +84,7 @@ ErrorHandler:
     ''' English text and unchecked gives Polish. Form3 must be open, or formabaz is Nothing and
     ''' setting Label16 throws with no handler here.
     ''' </summary>
-    Private Sub RadioButton2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton2.Click
         Dim formabaz As Form3 = Application.OpenForms.Item("Form3")
         If RadioButton2.Checked Then
 
@@ -102,7 +102,7 @@ ErrorHandler:
     ''' <summary>
     ''' The PPM labels have no "[%]" suffix, unlike the FPY ones.
     ''' </summary>
-    Private Sub RadioButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton1.Click
         Dim formabaz As Form3 = Application.OpenForms.Item("Form3")
         If RadioButton1.Checked Then
 

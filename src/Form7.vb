@@ -8,7 +8,7 @@ Partial Public Class Form7
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
 
-    Private Sub CheckBox2_CheckedChanged1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox2_CheckedChanged1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
         ' Form4 must be open. Otherwise OpenForms returns Nothing and the handler throws.
         Dim frm4 As Form4 = Application.OpenForms.Item("Form4")
         If CheckBox2.Checked = True Then
@@ -19,7 +19,7 @@ Partial Public Class Form7
         End If
     End Sub
 
-    Private Sub CheckBox16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox16.CheckedChanged
         Dim frm4 As Form4 = Application.OpenForms.Item("Form4")
         If CheckBox16.Checked = True Then
             frm4.DatagridView1.Columns(5).Visible = True
@@ -28,7 +28,7 @@ Partial Public Class Form7
         End If
     End Sub
 
-    Private Sub CheckBox17_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox17_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox17.CheckedChanged
         Dim frm5 As Form5 = Application.OpenForms.Item("Form5")
         ' Column 12 is switched in Form5 and Form14 together so both grids match. Both forms must
         ' be open.
@@ -42,7 +42,7 @@ Partial Public Class Form7
         End If
     End Sub
 
-    Private Sub CheckBox18_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox18_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox18.CheckedChanged
         Dim frm4 As Form4 = Application.OpenForms.Item("Form4")
         If CheckBox18.Checked = True Then
             frm4.DatagridView1.Columns(21).Visible = True
@@ -65,7 +65,7 @@ Partial Public Class Form7
         End If
     End Sub
 
-    Private Sub TextBox23_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox23_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox23.TextChanged
         Dim frm4 As Form4 = Application.OpenForms.Item("Form4")
         frm4.DatagridView1.Columns.Item(21).HeaderText = TextBox23.Text
     End Sub
@@ -77,12 +77,12 @@ Partial Public Class Form7
         frm14.DataGridView1.Columns.Item(14).HeaderText = TextBox24.Text
     End Sub
 
-    Private Sub Form7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Label5 holds the startup folder. CheckBox4_Click compares the storage path against it.
         Label5.Text = Application.StartupPath
     End Sub
 
-    Private Sub CheckBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.Click
         Dim MyValue As String
         Dim frm6 As Form6 = Application.OpenForms.Item("Form6")
         ' The warning appears only while Form6.TextBox1 holds text. With it empty, the switch
@@ -120,7 +120,7 @@ Partial Public Class Form7
         End If
     End Sub
 
-    Private Sub CheckBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox3.Click
         Dim MyValue As String
         Dim frm6 As Form6 = Application.OpenForms.Item("Form6")
         If frm6.TextBox1.Text <> "" Then
@@ -145,7 +145,7 @@ Partial Public Class Form7
         Main.ZmianaOknaDyskLokalny()
     End Sub
 
-    Private Sub TextBox2_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox2_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
         Dim allowedChar As String = "."
         ' Only digits, control keys such as Backspace, and "." get through. The matching
         ' TextChanged handler still enforces the numeric range.
@@ -154,21 +154,21 @@ Partial Public Class Form7
         End If
     End Sub
 
-    Private Sub TextBox3_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox3_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
         Dim allowedChar As String = "."
         If Char.IsDigit(e.KeyChar) = False And Char.IsControl(e.KeyChar) = False And allowedChar.IndexOf(e.KeyChar) = -1 Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub TextBox14_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox14_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox14.KeyPress
         Dim allowedChar As String = "."
         If Char.IsDigit(e.KeyChar) = False And Char.IsControl(e.KeyChar) = False And allowedChar.IndexOf(e.KeyChar) = -1 Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
         ' Setting Text here raises TextChanged again. Each reset value passes all three checks, so
         ' the recursion stops after one extra call. A leading "0" also catches entries like "0.5".
         If Mid(TextBox2.Text, 1, 1) = "0" Then
@@ -184,7 +184,7 @@ Partial Public Class Form7
         End If
     End Sub
 
-    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
         If Mid(TextBox3.Text, 1, 1) = "0" Then
             TextBox3.Text = 100
         End If
@@ -197,7 +197,7 @@ Partial Public Class Form7
         End If
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim frm4 As Form4 = Application.OpenForms.Item("Form4")
         Dim frm5 As Form5 = Application.OpenForms.Item("Form5")
         ' Only rows present when the button is pressed are resized, in both Form4 and Form5.
@@ -211,7 +211,7 @@ Partial Public Class Form7
         Next
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         On Error GoTo L0
         If CheckBox4.Checked = True Then
             ' TextBox4 is filled only by DataGridView2_CellClick. If it is empty, no row has been
@@ -274,7 +274,7 @@ L0:
         Main.ErrLog(Err.Description, "Form7.Button6.Click")
     End Sub
 
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         On Error GoTo L0
         If CheckBox4.Checked = True Then
             If DataGridView2.Rows.Count = 0 Or TextBox4.Text = "" Then
@@ -327,7 +327,7 @@ L0:
         Main.ErrLog(Err.Description, "Form7.Button17.Click")
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         On Error GoTo L0
         ' An empty grid returns before the confirmation dialog appears.
         If DataGridView1.Rows.Count = 0 Then
@@ -351,7 +351,7 @@ L0:
         Main.ErrLog(Err.Description, "Form7.Button8.Click")
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error GoTo L0
         Dim MyValue As String
         If CheckBox12.Checked = False Then
@@ -381,7 +381,7 @@ L0:
         Main.ErrLog(Err.Description, "Form7.Button1.Click")
     End Sub
 
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' The dialog result is not checked. After Cancel, TextBox1 receives whatever SelectedPath
         ' already held.
         Dirs.ShowDialog()
@@ -389,7 +389,7 @@ L0:
         Main.ZmianaOknaDyskLokalny()
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         On Error GoTo L0
         If TextBox9.Text = "" Then
             Exit Sub
@@ -431,7 +431,7 @@ L0:
         Main.ErrLog(Err.Description, "Form7.Button10.Click")
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         If TextBox11.PasswordChar = "*" Then
             TextBox11.PasswordChar = ""
         Else
@@ -439,7 +439,7 @@ L0:
         End If
     End Sub
 
-    Private Sub DataGridView2_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView2_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
         Dim row As Integer
         row = DataGridView2.CurrentRow.Index
         ' These fields are the editor that Button6 and Button17 read back. TextBox4 being

@@ -198,7 +198,7 @@ err:    ErrLog(Err.Description, "Form1.ZaladujZespol")
         End If
     End Sub
 
-    Private Sub InstrukcjaProgramuDalmetroToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstrukcjaProgramuDalmetroToolStripMenuItem.Click
+    Private Sub InstrukcjaProgramuDalmetroToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstrukcjaProgramuQdocToolStripMenuItem.Click
         Dim Plik1 As String
         Plik1 = "http://www.manual-host.example/manual_eng.pdf"
         ' Process.Start with a URL hands it to the default browser.
@@ -221,8 +221,8 @@ err:    ErrLog(Err.Description, "Form1.ZaladujZespol")
     End Sub
 
     Private Sub Main_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        Me.MaximizeBox = True
-        ' The last assignment wins, so the maximize button ends up disabled after every resize.
+        ' Keeps the maximize button disabled after every resize. Setting it on and off again here
+        ' would restyle the window, which raises Resize once more without end.
         Me.MaximizeBox = False
     End Sub
 

@@ -552,7 +552,7 @@ err_:
         Try
             For Each Folder As String In IO.Directory.GetDirectories(FolderPath)
                 ' The node key and text are the last path segment. Tag keeps the full path.
-                Dim NewNode As TreeNode = TNode.Nodes.Add(Folder.Substring(Folder.LastIndexOf("\"c) + 1), Folder.Substring(Folder.LastIndexOf("\"c) + 1), ImageIndex)
+                Dim NewNode As TreeNode = TNode.Nodes.Add(IO.Path.GetFileName(Folder), IO.Path.GetFileName(Folder), ImageIndex)
                 NewNode.Tag = Folder
                 ' "approved" is checked after "approve", so a folder with both files shows the
                 ' approved icon.

@@ -356,7 +356,7 @@ L0:
         Komunikat.Text = UCase("Wyjątek " + er + ".." + modul)
     End Sub
 
-    Private Sub DalmetroVer11ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DalmetroVer11ToolStripMenuItem.Click
+    Private Sub DalmetroVer11ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QdocVer11ToolStripMenuItem.Click
 
     End Sub
 
