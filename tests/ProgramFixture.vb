@@ -69,6 +69,26 @@ Public NotInheritable Class ProgramFixture
            End Sub)
     End Sub
 
+    ''' <summary>Starts a new, empty project from the main tool strip, answering its question with OK.</summary>
+    Public Sub NewProject()
+        Answer(Sub() Main.ToolStripButton7.PerformClick(), "OK")
+    End Sub
+
+    ''' <summary>Adds an operation through the fields of the flow diagram and its add button.</summary>
+    Public Sub AddOperation(ByVal number As String, ByVal name As String, Optional ByVal type As String = "Process",
+                            Optional ByVal func As String = "", Optional ByVal machine As String = "")
+        Ui(Sub()
+               Dim f3 As WindowsApplication1.Form3 = Application.OpenForms("Form3")
+               f3.Czysc()
+               f3.TextBox1.Text = number
+               f3.TextBox2.Text = name
+               f3.ComboBox1.Text = type
+               f3.TextBox4.Text = func
+               f3.TextBox3.Text = machine
+               f3.Button1.PerformClick()
+           End Sub)
+    End Sub
+
     ''' <summary>Runs code on the UI thread; its exception, or one the program raised since, is thrown here.</summary>
     Public Function Ui(Of T)(ByVal f As Func(Of T)) As T
         Dim r As IAsyncResult = _main.BeginInvoke(f)
