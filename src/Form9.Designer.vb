@@ -86,6 +86,7 @@ Partial Class Form9
         'CheckBox1
         '
         Me.CheckBox1.AutoSize = True
+        Me.CheckBox1.AutoCheck = False
         Me.CheckBox1.Location = New System.Drawing.Point(20, 70)
         Me.CheckBox1.Text = "Zapisz dokumenty pod tą samą nazwą i rewizją"
         Me.CheckBox1.Name = "CheckBox1"
@@ -93,6 +94,7 @@ Partial Class Form9
         'CheckBox2
         '
         Me.CheckBox2.AutoSize = True
+        Me.CheckBox2.AutoCheck = False
         Me.CheckBox2.Location = New System.Drawing.Point(20, 100)
         Me.CheckBox2.Text = "Zapisz dokumenty pod tą samą nazwą z nową rewizją"
         Me.CheckBox2.Name = "CheckBox2"
@@ -130,6 +132,7 @@ Partial Class Form9
         'CheckBox3
         '
         Me.CheckBox3.AutoSize = True
+        Me.CheckBox3.AutoCheck = False
         Me.CheckBox3.Location = New System.Drawing.Point(20, 160)
         Me.CheckBox3.Text = "Zapisz dokumenty pod nową nazwą i rewizją"
         Me.CheckBox3.Name = "CheckBox3"

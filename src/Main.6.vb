@@ -377,7 +377,6 @@ ErrorHandler:
             F6.TextBox1.Text = TreeView2.SelectedNode.Parent.Text
             F3.DataGridView1.ClearSelection()
             TreeView1.SelectedNode = TreeView1.Nodes(0).Nodes(1)
-            TreeView2.SelectedNode = TreeView1.Nodes(0)
 
 
             If F7.CheckBox4.Checked = True Then
