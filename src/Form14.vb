@@ -69,7 +69,7 @@ err:
     End Sub
 
     Private Sub TabControl1_Selected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles TabControl1.Selected
-        If e.TabPageIndex = 0 Then
+        If e.TabPageIndex = 0 AndAlso TreeView1.SelectedNode IsNot Nothing Then
             ' Both the English and Polish labels of the root node are checked, because the tree
             ' text follows the selected language.
             If TreeView1.SelectedNode.Text.ToString = "All attachments" Or TreeView1.SelectedNode.Text.ToString = "Wszystkie załączniki" Then
@@ -82,7 +82,7 @@ err:
         End If
         'Chart
         If e.TabPageIndex = 2 Then
-            DateTimePicker1.Text = Today
+            DateTimePicker1.Value = Today
             ' The date is passed as yyyy-MM-dd text, so the chart always opens on today's data for
             ' the system in Label2.
             ZaladujDane(Format(Date.Today, "yyyy-MM-dd"), Label2.Text)
@@ -356,8 +356,5 @@ err:
         Exit Sub
 err:
         Main.ErrLog(Err.Description, "LoadAllAttachemnts")
-    End Sub
-
-    Public Sub ZaladujDane(ByVal Data As String, ByVal Operacja As String)
     End Sub
 End Class
