@@ -44,11 +44,20 @@ Partial Public Class Form14
     End Function
 
     ''' <summary>
-    ''' Writes the records in the "~" format: every field followed by "~", every record ended by a line break.
+    ''' Writes the shown operation's records in the "~" format (every field followed by "~", every
+    ''' record ended by a line break) and shows them again.
     ''' </summary>
-    Sub ZapiszDane(ByVal Operacja As String, ByVal Rekordy As List(Of String()))
+    Sub ZapiszDane(ByVal Rekordy As List(Of String()))
         Directory.CreateDirectory(KatalogZalacznikow() & "\General")
-        File.WriteAllText(KatalogZalacznikow() & "\General\" & Operacja & ".txt", String.Concat(Rekordy.Select(Function(r) Join(r, "~") & "~" & vbCrLf)))
+        File.WriteAllText(KatalogZalacznikow() & "\General\" & NumerOperacji() & ".txt", String.Concat(Rekordy.Select(Function(r) Join(r, "~") & "~" & vbCrLf)))
+        PokazDane()
+    End Sub
+
+    ''' <summary>
+    ''' Records of the shown operation for the date in DateTimePicker1.
+    ''' </summary>
+    Sub PokazDane()
+        ZaladujDane(Format(DateTimePicker1.Value, "yyyy-MM-dd"), Label2.Text)
     End Sub
 
     Sub Komunikat(ByVal Kolor As Color, ByVal Pl As String, ByVal En As String)
@@ -112,7 +121,7 @@ err_:
     End Sub
 
     Private Sub DateTimePicker1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker1.ValueChanged
-        If Created Then ZaladujDane(Format(DateTimePicker1.Value, "yyyy-MM-dd"), Label2.Text)
+        If Created Then PokazDane()
     End Sub
 
     ''' <summary>
@@ -126,8 +135,7 @@ err_:
         End If
         Dim Rekordy As List(Of String()) = WczytajDane(NumerOperacji())
         Rekordy.Add(New String() {Format(DateTimePicker1.Value, "yyyy-MM-dd"), ComboBox1.Text, ComboBox2.Text, TextBox3.Text, UCase(CheckBox1.Checked.ToString), TextBox2.Text, NumerOperacji(), "", "", TextBox1.Text})
-        ZapiszDane(NumerOperacji(), Rekordy)
-        ZaladujDane(Format(DateTimePicker1.Value, "yyyy-MM-dd"), Label2.Text)
+        ZapiszDane(Rekordy)
         Komunikat(Color.Green, "Dane zostały dodane", "The data has been added")
         Exit Sub
 err_:
@@ -145,8 +153,7 @@ err_:
         End If
         Dim Rekordy As List(Of String()) = WczytajDane(NumerOperacji())
         Rekordy.RemoveAt(DataGridView3.SelectedRows(0).Tag)
-        ZapiszDane(NumerOperacji(), Rekordy)
-        ZaladujDane(Format(DateTimePicker1.Value, "yyyy-MM-dd"), Label2.Text)
+        ZapiszDane(Rekordy)
         Komunikat(Color.Green, "Dane zostały usunięte", "The data has been deleted")
         Exit Sub
 err_:
@@ -251,7 +258,7 @@ err_:
         If f3.WierszOperacji(NumerOperacji()) = -1 Or w < 0 Or w > f3.DataGridView1.Rows.Count - 1 Then Exit Sub
         Main.LoadControls(f3.DataGridView1.Rows(w).Cells(0).Value & " " & f3.DataGridView1.Rows(w).Cells(1).Value, Label1.Text)
         If TabControl1.SelectedIndex = 0 Then PokazZalaczniki()
-        If TabControl1.SelectedIndex = 2 Then ZaladujDane(Format(DateTimePicker1.Value, "yyyy-MM-dd"), Label2.Text)
+        If TabControl1.SelectedIndex = 2 Then PokazDane()
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form14.SasiedniaOperacja")
