@@ -27,7 +27,7 @@ Partial Public Class Form14
     End Function
 
     ''' <summary>
-    ''' Defect records of an operation (    ''' Defect records of an operation, 10 fields each, in file order (GAPS.md §4).lt;attachments folder    ''' Defect records of an operation, 10 fields each, in file order (GAPS.md §4).gt;\General\    ''' Defect records of an operation, 10 fields each, in file order (GAPS.md §4).lt;operation    ''' Defect records of an operation, 10 fields each, in file order (GAPS.md §4).gt;.txt), 10 fields each, in file order.
+    ''' Defect records of an operation (General\&lt;operation&gt;.txt in the attachments folder), 10 fields each, in file order.
     ''' </summary>
     Function WczytajDane(ByVal Operacja As String) As List(Of String())
         Dim Rekordy As New List(Of String())
