@@ -206,6 +206,8 @@ Partial Class Form4
         'TextBox1
         '
         Me.TextBox1.Size = New System.Drawing.Size(150, 25)
+        ' Mono sizes a tool strip text box by its text (no width when empty); this keeps it usable.
+        Me.TextBox1.TextBox.MinimumSize = New System.Drawing.Size(150, 0)
         Me.TextBox1.Name = "TextBox1"
         '
         'ToolStripButton13
@@ -535,10 +537,10 @@ Partial Class Form4
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.ShowInTaskbar = False
         Me.Text = "Form4"
-        Me.Controls.Add(Me.DatagridView1)
         Me.Controls.Add(Me.PictureBox3)
         Me.Controls.Add(Me.PictureBox2)
         Me.Controls.Add(Me.PictureBox1)
+        Me.Controls.Add(Me.DatagridView1)
         Me.Controls.Add(Me.DataGridView2)
         Me.Controls.Add(Me.ProgressBar1)
         Me.Controls.Add(Me.Label2)
