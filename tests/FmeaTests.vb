@@ -21,6 +21,15 @@ Public Class FmeaTests
         app.AddOperation("20", "Bend", func:="Angle")
     End Sub
 
+    ''' <summary>A second row of operation 10, inserted below its first, with "Crack" in column 3; current.</summary>
+    Private Sub DrugiWiersz()
+        Projekt()
+        Na(3, 0)
+        app.Ui(Sub() f4.ToolStripButton6.PerformClick())
+        Wpisz(1, 3, "Crack")
+        Na(3, 1)
+    End Sub
+
     Private Sub Na(ByVal c As Integer, ByVal r As Integer)
         app.Ui(Sub() g.CurrentCell = g(c, r))
     End Sub
@@ -119,11 +128,7 @@ Public Class FmeaTests
 
     <Fact>
     Public Sub DeleteRowAndUndoRestoresIt()
-        Projekt()
-        Na(3, 0)
-        app.Ui(Sub() f4.ToolStripButton6.PerformClick())
-        Wpisz(1, 3, "Crack")
-        Na(3, 1)
+        DrugiWiersz()
         app.Answer(Sub() f4.ToolStripButton5.PerformClick(), "OK")
         Assert.DoesNotContain("Crack", Kolumna(3))
         app.Ui(Sub() f4.ToolStripButton12.PerformClick())
@@ -143,11 +148,7 @@ Public Class FmeaTests
 
     <Fact>
     Public Sub CopyCutAndPasteARowWithinItsOperation()
-        Projekt()
-        Na(3, 0)
-        app.Ui(Sub() f4.ToolStripButton6.PerformClick())
-        Wpisz(1, 3, "Crack")
-        Na(3, 1)
+        DrugiWiersz()
         app.Ui(Sub() f4.ToolStripButton4.PerformClick())
         app.Ui(Sub() f4.ToolStripButton11.PerformClick())
         Wpisz(2, 3, "Dent")
