@@ -304,6 +304,7 @@ err_:
         Main.TreeView1.SelectedNode = Main.TreeView1.Nodes(0).Nodes(1)
         Wezel.Remove()
         DataGridView1.Rows.RemoveAt(w)
+        DataGridView1.ClearSelection()
         ZmienBlok(f4.DatagridView1, Numer, "", True)
         ZmienBlok(f5.DataGridView1, Numer, "", True)
         f4.NumRowAktualizacja()
