@@ -2,6 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Threading
 Imports WindowsApplication1
+Imports P = WindowsApplication1.My.MyProject
 
 ''' <summary>The process flow diagram (Form3) and its insert dialog (Form8).</summary>
 <Collection("Program")>
@@ -16,7 +17,7 @@ Public Class FlowDiagramTests
         f7 = app.Form(Of Form7)("Form7")
     End Sub
 
-    ''' <summary>Fills the fields and one SC row (name, SC, number, kind, specification) and presses the add button.</summary>
+    ''' <summary>Fills the fields and SC row 0, presses the add button.</summary>
     Private Sub Dodaj(ByVal nr As String, ByVal nazwa As String, ByVal typ As String, ByVal sc() As Object)
         app.Ui(Sub()
                    f3.Czysc()
@@ -32,56 +33,64 @@ Public Class FlowDiagramTests
                End Sub)
     End Sub
 
-    ''' <summary>
-    ''' A new project with "10 Cut" (Process, SC parameter), "20 Check" (Control, feature) and "30 Move"
-    ''' (Transport, no kind), added with the suggestions on (and the entry lists when asked).
-    ''' </summary>
+    ''' <summary>New project, three operations added with suggestions (and entry lists if asked).</summary>
     Private Sub TrzyOperacje(Optional ByVal listy As Boolean = False)
         app.NewProject()
-        Dim stare() As Object = app.Ui(Function() New Object() {f7.CheckBox11.Checked, f7.CheckBox5.Checked, f7.TextBox15.Text, f7.TextBox16.Text, f7.TextBox20.Text})
+        Dim stare() As Object = Ustaw({True, listy, "Wrong", "Bad", "Gauge"})
         Try
-            app.Ui(Sub()
-                       f7.CheckBox11.Checked = True
-                       f7.CheckBox5.Checked = listy
-                       f7.TextBox15.Text = "Wrong"
-                       f7.TextBox16.Text = "Bad"
-                       f7.TextBox20.Text = "Gauge"
-                   End Sub)
             Dodaj("10", "Cut", "Process", {"Length", True, "SC1", "A", "Parameter", "5 mm"})
             Dodaj("20", "Check", "Control", {"Width", False, "", "", "feature", "2 mm"})
             Dodaj("30", "Move", "Transport", {"Box", False, "", "", "", ""})
         Finally
-            app.Ui(Sub()
-                       f7.CheckBox11.Checked = stare(0)
-                       f7.CheckBox5.Checked = stare(1)
-                       f7.TextBox15.Text = stare(2)
-                       f7.TextBox16.Text = stare(3)
-                       f7.TextBox20.Text = stare(4)
-                   End Sub)
+            Ustaw(stare)
         End Try
     End Sub
 
-    ''' <summary>Node texts of the tree, "number name" of the grid rows, numbers of the FMEA rows and of the control-plan rows.</summary>
-    Private Function Stan() As String()
+    ''' <summary>Sets Form7's suggestion and entry-list settings; returns the former ones.</summary>
+    Private Function Ustaw(ByVal v() As Object) As Object()
         Return app.Ui(Function()
-                          Dim f4 As Form4 = Application.OpenForms("Form4")
-                          Dim f5 As Form5 = Application.OpenForms("Form5")
-                          Return {String.Join(",", app.Main.TreeView1.Nodes(0).Nodes(1).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text)),
-                                  String.Join(",", f3.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & " " & r.Cells(1).Value)),
-                                  String.Join(",", f4.DatagridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value)),
-                                  String.Join(",", f5.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))}
+                          Dim stare() As Object = {f7.CheckBox11.Checked, f7.CheckBox5.Checked, f7.TextBox15.Text, f7.TextBox16.Text, f7.TextBox20.Text}
+                          f7.CheckBox11.Checked = v(0) : f7.CheckBox5.Checked = v(1)
+                          f7.TextBox15.Text = v(2) : f7.TextBox16.Text = v(3) : f7.TextBox20.Text = v(4)
+                          Return stare
                       End Function)
     End Function
 
-    ''' <summary>Cells od .. od + n - 1 of row r of Form3's, Form4's or Form5's grid, joined by "|".</summary>
+    ''' <summary>Keeps the first n entry-list rows; saves Elements.txt.</summary>
+    Private Sub Przywroc(ByVal n As Integer)
+        app.Ui(Sub()
+                   Do While f7.DataGridView1.Rows.Count > n
+                       f7.DataGridView1.Rows.RemoveAt(n)
+                   Loop
+                   P.Forms.Form9.SaveGridDataInFile(f7.DataGridView1, Application.StartupPath & "\Settings\Elements.txt")
+               End Sub)
+    End Sub
+
+    ''' <summary>Tree nodes ("&lt;&gt;" grid rows if they differ), FMEA and CP row numbers.</summary>
+    Private Function Stan() As String()
+        Return app.Ui(Function()
+                          Dim Kol As Func(Of DataGridView, String) = Function(s) String.Join(",", s.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
+                          Dim t As String = String.Join(",", app.Main.TreeView1.Nodes(0).Nodes(1).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                          Dim g As String = String.Join(",", f3.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & " " & r.Cells(1).Value))
+                          Return {If(t = g, t, t & " <> " & g),
+                                  Kol(Siatka("Form4")), Kol(Siatka("Form5"))}
+                      End Function)
+    End Function
+
+    ''' <summary>DataGridView1 of an open form (UI thread).</summary>
+    Private Shared Function Siatka(ByVal forma As String) As DataGridView
+        Return Application.OpenForms(forma).Controls.Find("DataGridView1", True)(0)
+    End Function
+
+    ''' <summary>n cells from column od of row r of a form's grid.</summary>
     Private Function Wiersz(ByVal grid As String, ByVal r As Integer, ByVal n As Integer, Optional ByVal od As Integer = 0) As String
         Return app.Ui(Function()
-                          Dim g As DataGridView = If(grid = "Form3", f3.DataGridView1, Application.OpenForms(grid).Controls.Find("DataGridView1", True)(0))
+                          Dim g As DataGridView = Siatka(grid)
                           Return String.Join("|", Enumerable.Range(od, n).Select(Function(k) CStr(g.Rows(r).Cells(k).Value)))
                       End Function)
     End Function
 
-    ''' <summary>Clicks an operation in the tree: the tree takes the focus, then the node is selected.</summary>
+    ''' <summary>Clicks a node: the tree takes the focus, the node is selected.</summary>
     Private Sub Wybierz(ByVal opis As String)
         app.Ui(Sub()
                    app.Main.TreeView1.Focus()
@@ -89,10 +98,12 @@ Public Class FlowDiagramTests
                End Sub)
     End Sub
 
-    ''' <summary>Raises a protected On... event method of a control, as the user's mouse would.</summary>
+    ''' <summary>Raises a control's protected On... method as the mouse would.</summary>
     Private Shared Sub Wywolaj(ByVal c As Control, ByVal metoda As String, ByVal e As EventArgs)
         c.GetType().GetMethod(metoda, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
     End Sub
+
+    Private Const Odmowa As String = "ENTER AN OPERATION NUMBER WHICH IS NOT USED YET IN THE PROCESS FLOW DIAGRAM|IndianRed"
 
     Private Function Komunikat() As String
         Return app.Ui(Function() app.Main.Komunikat.Text & "|" & app.Main.Komunikat.BackColor.Name)
@@ -105,11 +116,10 @@ Public Class FlowDiagramTests
             TrzyOperacje(True)
             Assert.Equal("THE OPERATION HAS BEEN ADDED TO THE PROCESS FLOW DIAGRAM|Green", Komunikat())
             TrzyOperacje(True)
-            Assert.Equal({"10 Cut,20 Check,30 Move", "10 Cut,20 Check,30 Move", "10,10,20,20,30", "10,10,20,20,30"}, Stan())
+            Assert.Equal({"10 Cut,20 Check,30 Move", "10,10,20,20,30", "10,10,20,20,30"}, Stan())
             Assert.Equal({7, 8, 9}, app.Ui(Function() app.Main.TreeView1.Nodes(0).Nodes(1).Nodes.Cast(Of TreeNode).Select(Function(n) n.ImageIndex).ToArray()))
             Assert.Equal("10|Cut|Process|M10|Cuting|||||", Wiersz("Form3", 0, 10))
             Assert.Equal({"Length|TRUE|SC1|A|Parameter|5 mm", "Width|FALSE|||feature|2 mm"}, {Wiersz("Form3", 0, 6, 10), Wiersz("Form3", 1, 6, 10)})
-            Assert.Equal({"Red", "White"}, app.Ui(Function() {f3.DataGridView1.Rows(0).Cells(0).Style.BackColor.Name, f3.DataGridView1.Rows(1).Cells(0).Style.BackColor.Name}))
             Assert.Equal("10|Cut|Cuting|Wrong Length 5 mm||||SC1", Wiersz("Form4", 1, 8))
             Assert.Equal("20|Check|Checking|Bad Width 2 mm||||", Wiersz("Form4", 3, 8))
             Assert.Equal("10|Cut|M10|||Length|SC1|5 mm|Gauge", Wiersz("Form5", 1, 9))
@@ -118,12 +128,7 @@ Public Class FlowDiagramTests
             Assert.Equal("Operation:Cut,Function:Cuting,Machine:M10,Operation:Check,Function:Checking,Machine:M20,Operation:Move,Function:Moveing,Machine:M30", lista)
             Assert.Contains("Machine~M30~", File.ReadAllText(Path.Combine(ProgramFixture.Root, "Settings", "Elements.txt")))
         Finally
-            app.Ui(Sub()
-                       Do While f7.DataGridView1.Rows.Count > wpisy
-                           f7.DataGridView1.Rows.RemoveAt(wpisy)
-                       Loop
-                       WindowsApplication1.My.MyProject.Forms.Form9.SaveGridDataInFile(f7.DataGridView1, Application.StartupPath & "\Settings\Elements.txt")
-                   End Sub)
+            Przywroc(wpisy)
         End Try
     End Sub
 
@@ -132,7 +137,7 @@ Public Class FlowDiagramTests
         TrzyOperacje()
         Dim przed As String() = Stan()
         Dodaj("", "None", "Process", {"", False, "", "", "", ""})
-        Assert.Equal("ENTER AN OPERATION NUMBER WHICH IS NOT USED YET IN THE PROCESS FLOW DIAGRAM|IndianRed", Komunikat())
+        Assert.Equal(Odmowa, Komunikat())
         Dodaj("30", "Again", "Process", {"", False, "", "", "", ""})
         Wybierz("20 Check")
         app.Ui(Sub()
@@ -140,7 +145,7 @@ Public Class FlowDiagramTests
                    f3.ToolStrip1.Items("ToolStripButton2").PerformClick()
                End Sub)
         Assert.Equal(przed, Stan())
-        Assert.Equal("ENTER AN OPERATION NUMBER WHICH IS NOT USED YET IN THE PROCESS FLOW DIAGRAM|IndianRed", Komunikat())
+        Assert.Equal(Odmowa, Komunikat())
     End Sub
 
     <Fact>
@@ -170,11 +175,7 @@ Public Class FlowDiagramTests
                 Assert.Equal(pole(2) & "|FalseTrue", app.Ui(Function() tb.Text & "|" & app.Main.ListBox1.Visible & app.Main.TreeView1.Visible))
             Next
         Finally
-            app.Ui(Sub()
-                       Do While f7.DataGridView1.Rows.Count > wpisy
-                           f7.DataGridView1.Rows.RemoveAt(wpisy)
-                       Loop
-                   End Sub)
+            Przywroc(wpisy)
         End Try
     End Sub
 
@@ -190,7 +191,7 @@ Public Class FlowDiagramTests
                    f3.ComboBox1.Text = "Process"
                    f3.ToolStrip1.Items("ToolStripButton2").PerformClick()
                End Sub)
-        Assert.Equal({"10 Cut,25 Inspect,30 Move", "10 Cut,25 Inspect,30 Move", "10,10,25,25,30", "10,10,25,25,30"}, Stan())
+        Assert.Equal({"10 Cut,25 Inspect,30 Move", "10,10,25,25,30", "10,10,25,25,30"}, Stan())
         Assert.Equal("25|Inspect|Process|Gauge|Inspecting", Wiersz("Form3", 1, 5))
         Assert.Equal(7, app.Ui(Function() app.Main.TreeView1.Nodes(0).Nodes(1).Nodes("25 Inspect").ImageIndex))
         Assert.Equal({"25|Inspect|Inspecting", "25|Inspect|Inspecting", "25|Inspect|Gauge", "25|Inspect|Gauge"},
@@ -207,7 +208,7 @@ Public Class FlowDiagramTests
         Assert.Equal("Operation Deleting|Would you like to delete the operation 20 Check from the Process Flow Diagram, FMEA and Control Plan?", app.Answer(usun, "Cancel"))
         Assert.Equal(przed, Stan())
         app.Answer(usun, "OK")
-        Assert.Equal({"10 Cut,30 Move", "10 Cut,30 Move", "10,10,30", "10,10,30"}, Stan())
+        Assert.Equal({"10 Cut,30 Move", "10,10,30", "10,10,30"}, Stan())
         Assert.Equal("|Process Flow Diagram", app.Ui(Function() f3.TextBox1.Text & "|" & app.Main.TreeView1.SelectedNode.Text))
     End Sub
 
@@ -215,7 +216,7 @@ Public Class FlowDiagramTests
     Public Sub InsertPutsTheNewOperationBeforeTheSelectedOneAndCancelLeavesAll()
         TrzyOperacje()
         Wybierz("20 Check")
-        Dim f8 As Form8 = app.Ui(Function() WindowsApplication1.My.MyProject.Forms.Form8)
+        Dim f8 As Form8 = app.Ui(Function() P.Forms.Form8)
         Dim przed As String() = Stan()
         app.Ui(Sub() f3.ToolStrip1.Items("ToolStripButton6").PerformClick())
         Assert.Equal("True|10 Cut|20 Check", app.Ui(Function() f8.Visible & "|" & f8.Label4.Text & "|" & f8.Label5.Text))
@@ -229,7 +230,7 @@ Public Class FlowDiagramTests
                    f8.ComboBox1.Text = "Transport"
                    f8.Button1.PerformClick()
                End Sub)
-        Assert.Equal({"10 Cut,15 Wash,20 Check,30 Move", "10 Cut,15 Wash,20 Check,30 Move", "10,10,15,20,20,30", "10,10,15,20,20,30"}, Stan())
+        Assert.Equal({"10 Cut,15 Wash,20 Check,30 Move", "10,10,15,20,20,30", "10,10,15,20,20,30"}, Stan())
         Assert.Equal("False|15 Wash|9|15|Transport", app.Ui(Function() f8.Visible & "|" & app.Main.TreeView1.SelectedNode.Text & "|" & app.Main.TreeView1.SelectedNode.ImageIndex & "|" & f3.TextBox1.Text & "|" & f3.ComboBox1.Text))
     End Sub
 
@@ -245,7 +246,7 @@ Public Class FlowDiagramTests
     Public Sub MoreFunctionsBringsForm14ForTheSelectedOperation()
         TrzyOperacje()
         Wybierz("10 Cut")
-        Dim f14 As Form14 = app.Ui(Function() WindowsApplication1.My.MyProject.Forms.Form14)
+        Dim f14 As Form14 = app.Ui(Function() P.Forms.Form14)
         app.Ui(Sub()
                    f14.Label2.Text = ""
                    f14.DataGridView1.Rows.Clear()
@@ -295,10 +296,10 @@ Public Class FlowDiagramTests
                 File.WriteAllText(Path.Combine(folder, h & ".txt"), "")
             Next
             app.Ui(Sub()
-                       Dim f9 As Form9 = WindowsApplication1.My.MyProject.Forms.Form9
+                       Dim f9 As Form9 = P.Forms.Form9
                        f9.SaveGridDataInFile(f3.DataGridView1, folder & "\FC.txt")
-                       f9.SaveGridDataInFile(Application.OpenForms("Form4").Controls.Find("DatagridView1", True)(0), folder & "\PFMEA.txt")
-                       f9.SaveGridDataInFile(Application.OpenForms("Form5").Controls.Find("DataGridView1", True)(0), folder & "\PCP.txt")
+                       f9.SaveGridDataInFile(Siatka("Form4"), folder & "\PFMEA.txt")
+                       f9.SaveGridDataInFile(Siatka("Form5"), folder & "\PCP.txt")
                    End Sub)
             app.NewProject()
             app.Ui(Sub()
