@@ -13,8 +13,9 @@ Public Class ControlPlanTests
     End Sub
 
     ''' <summary>
-    ''' A new project with operations 10 and 20 added in the flow diagram, a second row of 10 as a
-    ''' saved plan has it, and the control plan opened from the project tree:
+    ''' A new project with operations 10 and 20 added in the flow diagram and a second row of 10 as a
+    ''' saved plan has it (the plan is not brought forward from the project tree: under Mono a maximized
+    ''' document form makes opening a project later in the run very slow):
     ''' row 0 (10, "1", evaluation "Caliper"), row 1 (10, "2", "Gauge"), row 2 (20, "3").
     ''' </summary>
     Private Sub Plan()
@@ -30,7 +31,6 @@ Public Class ControlPlanTests
                    f5.DataGridView1(3, 1).Value = "2"
                    f5.DataGridView1(8, 1).Value = "Gauge"
                    f5.DataGridView1(3, 2).Value = "3"
-                   app.Main.TreeView1.SelectedNode = app.Main.TreeView1.Nodes(0).Nodes(5)
                End Sub)
     End Sub
 
