@@ -12,7 +12,7 @@ Partial Public Class Form7
         ' Form4 must be open. Otherwise OpenForms returns Nothing and the handler throws.
         Dim frm4 As Form4 = Application.OpenForms.Item("Form4")
         If CheckBox2.Checked = True Then
-            frm4.DatagridView1.Columns.Item(2).Width = 0
+            frm4.DatagridView1.Columns.Item(2).Width = frm4.DatagridView1.Columns.Item(2).MinimumWidth
         Else
             ' Unhiding always restores a fixed width of 100, not the width the column had before.
             frm4.DatagridView1.Columns.Item(2).Width = 100
@@ -379,6 +379,22 @@ L0:
         Exit Sub
 L0:
         Main.ErrLog(Err.Description, "Form7.Button1.Click")
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        On Error GoTo L0
+        ' The whole grid, as the user edited it, is written to Elements.txt in the startup folder.
+        Form9.SaveGridDataInFile(Me.DataGridView1, Application.StartupPath & "\Settings\Elements.txt")
+        Main.Komunikat.BackColor = Color.Green
+        Main.Timer1.Enabled = True
+        If CheckBox12.Checked = False Then
+            Main.Komunikat.Text = UCase("Zmiany wprowadzone na listach zostały zapisane")
+        Else
+            Main.Komunikat.Text = UCase("The lists have been saved")
+        End If
+        Exit Sub
+L0:
+        Main.ErrLog(Err.Description, "Form7.Button2.Click")
     End Sub
 
     Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
