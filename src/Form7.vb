@@ -12,6 +12,7 @@ Partial Public Class Form7
         ' Form4 must be open. Otherwise OpenForms returns Nothing and the handler throws.
         Dim frm4 As Form4 = Application.OpenForms.Item("Form4")
         If CheckBox2.Checked = True Then
+            ' The narrowest width allowed: a width below MinimumWidth throws under Mono.
             frm4.DatagridView1.Columns.Item(2).Width = frm4.DatagridView1.Columns.Item(2).MinimumWidth
         Else
             ' Unhiding always restores a fixed width of 100, not the width the column had before.

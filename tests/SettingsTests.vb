@@ -38,6 +38,12 @@ Public Class SettingsTests
         Return e.Handled
     End Function
 
+    ''' <summary>Values read on the UI thread from the document forms, joined by ",".</summary>
+    Private Function Odczyt(ByVal f As Func(Of Form3, Form4, Form5, Form14, Object())) As String
+        Return app.Ui(Function() String.Join(",", f(Application.OpenForms("Form3"), Application.OpenForms("Form4"), Application.OpenForms("Form5"),
+                                                     WindowsApplication1.My.MyProject.Forms.Form14)))
+    End Function
+
     ''' <summary>The general settings as the program starts with them.</summary>
     Private Sub Domyslne()
         Dim f7 As Form7 = Karta(0)
@@ -82,15 +88,10 @@ Public Class SettingsTests
     Public Sub ColumnSettingsHideShowAndNameTheDocumentColumns()
         Dim f7 As Form7 = Karta(0)
         Dim kolumny As Func(Of String) =
-            Function() app.Ui(Function()
-                                  Dim f4 As Form4 = Application.OpenForms("Form4")
-                                  Dim f5 As Form5 = Application.OpenForms("Form5")
-                                  Dim f14 As Form14 = WindowsApplication1.My.MyProject.Forms.Form14
-                                  Return String.Join(",", f4.DatagridView1.Columns(2).Width = f4.DatagridView1.Columns(2).MinimumWidth, f4.DatagridView1.Columns(5).Visible,
-                                                     f5.DataGridView1.Columns(12).Visible, f14.DataGridView1.Columns(12).Visible, f4.DatagridView1.Columns(21).Visible,
-                                                     f4.DatagridView1.Columns(21).HeaderText, f5.DataGridView1.Columns(14).Visible, f14.DataGridView1.Columns(14).Visible,
-                                                     f5.DataGridView1.Columns(14).HeaderText, f14.DataGridView1.Columns(14).HeaderText)
-                              End Function)
+            Function() Odczyt(Function(f3, f4, f5, f14) {f4.DatagridView1.Columns(2).Width = f4.DatagridView1.Columns(2).MinimumWidth, f4.DatagridView1.Columns(5).Visible,
+                                                          f5.DataGridView1.Columns(12).Visible, f14.DataGridView1.Columns(12).Visible, f4.DatagridView1.Columns(21).Visible,
+                                                          f4.DatagridView1.Columns(21).HeaderText, f5.DataGridView1.Columns(14).Visible, f14.DataGridView1.Columns(14).Visible,
+                                                          f5.DataGridView1.Columns(14).HeaderText, f14.DataGridView1.Columns(14).HeaderText})
         Try
             app.Ui(Sub()
                        For Each c As CheckBox In {f7.CheckBox2, f7.CheckBox16, f7.CheckBox17, f7.CheckBox18, f7.CheckBox19}
@@ -138,12 +139,8 @@ Public Class SettingsTests
     Public Sub DefectivenessFieldsAndFpyOrPpmFollowTheSettings()
         Dim f7 As Form7 = Karta(0)
         Dim pola As Func(Of String) =
-            Function() app.Ui(Function()
-                                  Dim f14 As Form14 = WindowsApplication1.My.MyProject.Forms.Form14
-                                  Dim f3 As Form3 = Application.OpenForms("Form3")
-                                  Return String.Join(",", f14.DataGridView3.Columns(1).Visible, f14.DataGridView3.Columns(5).Visible, f14.DataGridView3.Columns(4).Visible,
-                                                     f14.ToolStripLabel3.Text, f3.Label16.Text)
-                              End Function)
+            Function() Odczyt(Function(f3, f4, f5, f14) {f14.DataGridView3.Columns(1).Visible, f14.DataGridView3.Columns(5).Visible, f14.DataGridView3.Columns(4).Visible,
+                                                          f14.ToolStripLabel3.Text, f3.Label16.Text})
         Try
             app.Ui(Sub()
                        f7.CheckBox13.Checked = False
@@ -190,16 +187,12 @@ Public Class SettingsTests
         Dim f7 As Form7 = Karta(0)
         Dim plik As String = Path.Combine(Ustawienia, "settings.txt")
         Dim stan As Func(Of String) =
-            Function() app.Ui(Function()
-                                  Dim f4 As Form4 = Application.OpenForms("Form4")
-                                  Dim f5 As Form5 = Application.OpenForms("Form5")
-                                  Dim f3 As Form3 = Application.OpenForms("Form3")
-                                  Return String.Join(",", f7.TextBox2.Text, f7.TextBox3.Text, f7.TextBox14.Text, f7.TextBox15.Text, f7.TextBox16.Text, f7.TextBox20.Text,
-                                                     f7.TextBox22.Text, f7.CheckBox1.Checked, f7.CheckBox10.Checked, f7.CheckBox11.Checked, f7.CheckBox13.Checked,
-                                                     f7.RadioButton1.Checked, f7.RadioButton2.Checked, f4.DatagridView1.AutoSizeRowsMode, f4.DatagridView1.Columns(2).Width = f4.DatagridView1.Columns(2).MinimumWidth,
-                                                     f4.DatagridView1.Columns(5).Visible, f4.DatagridView1.Columns(21).HeaderText, f5.DataGridView1.Columns(12).Visible,
-                                                     f5.DataGridView1.Columns(14).HeaderText, WindowsApplication1.My.MyProject.Forms.Form14.DataGridView3.Columns(1).Visible, f3.Label16.Text)
-                              End Function)
+            Function() Odczyt(Function(f3, f4, f5, f14) {f7.TextBox2.Text, f7.TextBox3.Text, f7.TextBox14.Text, f7.TextBox15.Text, f7.TextBox16.Text, f7.TextBox20.Text,
+                                                          f7.TextBox22.Text, f7.CheckBox1.Checked, f7.CheckBox10.Checked, f7.CheckBox11.Checked, f7.CheckBox13.Checked,
+                                                          f7.RadioButton1.Checked, f7.RadioButton2.Checked, f4.DatagridView1.AutoSizeRowsMode,
+                                                          f4.DatagridView1.Columns(2).Width = f4.DatagridView1.Columns(2).MinimumWidth, f4.DatagridView1.Columns(5).Visible,
+                                                          f4.DatagridView1.Columns(21).HeaderText, f5.DataGridView1.Columns(12).Visible, f5.DataGridView1.Columns(14).HeaderText,
+                                                          f14.DataGridView3.Columns(1).Visible, f3.Label16.Text})
         Try
             app.Ui(Sub()
                        f7.TextBox2.Text = "45" : f7.TextBox3.Text = "150" : f7.TextBox14.Text = "7" : f7.TextBox22.Text = "14"
