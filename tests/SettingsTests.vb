@@ -33,21 +33,22 @@ Public Class SettingsTests
         Return e.Handled
     End Function
 
-    ''' <summary>The general settings as the program starts with them.</summary>
-    Private Sub Domyslne()
+    ''' <summary>The general settings as the program starts with them, or all of them changed.</summary>
+    Private Sub Ustaw(ByVal zmienione As Boolean)
         Dim f7 As Form7 = Karta(0)
         app.Ui(Sub()
-            f7.TextBox2.Text = "80" : f7.TextBox3.Text = "100" : f7.TextBox14.Text = "10" : f7.TextBox22.Text = "30"
-            For Each t As TextBox In {f7.TextBox15, f7.TextBox16, f7.TextBox20, f7.TextBox23, f7.TextBox24}
-                t.Text = ""
+            Dim t As TextBox() = {f7.TextBox2, f7.TextBox3, f7.TextBox14, f7.TextBox22, f7.TextBox15, f7.TextBox16, f7.TextBox20, f7.TextBox23, f7.TextBox24}
+            Dim w As String() = If(zmienione, {"45", "150", "7", "14", "Temperature", "Diameter", "Check", "Cost", "Gauge"}, {"80", "100", "10", "30", "", "", "", "", ""})
+            For i As Integer = 0 To t.Length - 1
+                t(i).Text = w(i)
             Next
             For Each c As CheckBox In {f7.CheckBox1, f7.CheckBox2, f7.CheckBox10, f7.CheckBox11, f7.CheckBox16, f7.CheckBox17, f7.CheckBox18, f7.CheckBox19}
-                c.Checked = False
+                c.Checked = zmienione
             Next
             For Each c As CheckBox In {f7.CheckBox13, f7.CheckBox14, f7.CheckBox15}
-                c.Checked = True
+                c.Checked = Not zmienione
             Next
-            f7.RadioButton2.PerformClick()
+            If zmienione Then f7.RadioButton1.PerformClick() Else f7.RadioButton2.PerformClick()
         End Sub)
     End Sub
 
@@ -77,7 +78,7 @@ Public Class SettingsTests
             Assert.Equal("Red,White,White", kolory("150"))
             Assert.Equal("White,Black,White", kolory("200"))
         Finally
-            Domyslne()
+            Ustaw(False)
         End Try
     End Sub
 
@@ -102,7 +103,7 @@ Public Class SettingsTests
             Assert.Equal({"80", "80", "80", "150", "100", "100", "100", "1000", "10", "10", "25", "1", "30", "90",
                           "True/False", "True/False", "True/False"}, wyniki)
         Finally
-            Domyslne()
+            Ustaw(False)
         End Try
     End Sub
 
@@ -122,31 +123,20 @@ Public Class SettingsTests
                                f7.RadioButton1.Checked, f14.ToolStripLabel3.Text, f3.Label16.Text)
         End Function)
         Try
-            app.Ui(Sub()
-                f7.TextBox2.Text = "45" : f7.TextBox3.Text = "150" : f7.TextBox14.Text = "7" : f7.TextBox22.Text = "14"
-                f7.TextBox15.Text = "Temperature" : f7.TextBox16.Text = "Diameter" : f7.TextBox20.Text = "Check"
-                f7.TextBox23.Text = "Cost" : f7.TextBox24.Text = "Gauge"
-                For Each c As CheckBox In {f7.CheckBox1, f7.CheckBox2, f7.CheckBox10, f7.CheckBox11, f7.CheckBox16, f7.CheckBox17, f7.CheckBox18, f7.CheckBox19}
-                    c.Checked = True
-                Next
-                For Each c As CheckBox In {f7.CheckBox13, f7.CheckBox14, f7.CheckBox15}
-                    c.Checked = False
-                Next
-                f7.RadioButton1.PerformClick()
-                f7.SaveSettings()
-            End Sub)
+            Ustaw(True)
+            app.Ui(Sub() f7.SaveSettings())
             Dim zmienione As String = stan()
             Assert.Equal("45,150,7,Temperature,Diameter,Check,14,True,True,AllCells,True,True,True,Cost,True,True,True,True,Gauge,Gauge," &
                          "False,False,False,True,PPM target,PPM target", zmienione)
             ' What the start reads back (every value: ReadSettings below restores them all from this file).
             Assert.Subset(New HashSet(Of String)(File.ReadAllLines(Path.Combine(Ustawienia, "settings.txt"))),
                           New HashSet(Of String) From {"#RowHeight#45", "#HideFunCol#True", "#polezmiana#False", "#polePpm#True", "#TextAddExtraCp#Gauge"})
-            Domyslne()
+            Ustaw(False)
             Assert.Equal("80,100,10,,,,30,False,False,None,False,False,False,,False,False,False,False,,,True,True,True,False,FPY target,FPY target [%]", stan())
             app.Ui(Sub() f7.ReadSettings())
             Assert.Equal(zmienione, stan())
         Finally
-            Domyslne()
+            Ustaw(False)
             app.Ui(Sub() f7.SaveSettings())
         End Try
     End Sub
