@@ -169,9 +169,9 @@ Partial Class Form11
         Series1.ChartArea = "ChartArea1"
         Series1.Name = "Series1"
         Me.Chart1.Series.Add(Series1)
-        Me.Chart1.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.Chart1.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.Chart1.Location = New System.Drawing.Point(8, 340)
-        Me.Chart1.Size = New System.Drawing.Size(1044, 250)
+        Me.Chart1.Size = New System.Drawing.Size(1044, 240)
         Me.Chart1.Name = "Chart1"
         '
         'Form11

@@ -108,8 +108,9 @@ ErrorHandler:
     End Sub
 
     Private Sub ToolStripButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
-        ' Any width other than 170 counts as collapsed and is restored to 170.
-        If SplitContainer1.Width = 170 Then
+        ' Any width other than 1 counts as shown (autoscaling may widen the designer's 170) and
+        ' is collapsed to 1; a collapsed explorer is restored to 170.
+        If SplitContainer1.Width <> 1 Then
             SplitContainer1.Width = 1
             ToolStripButton8.Image = Me.ImageList1.Images(12)
         Else

@@ -362,8 +362,9 @@ L0:
 
     Private Sub OpenPath_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenPath.Click
         If TreeView2.SelectedNode Is Nothing Then Exit Sub
-        ' The folder path from Tag is passed to Explorer as its argument.
-        Process.Start("explorer.exe", TreeView2.SelectedNode.Tag)
+        ' The folder path from Tag is passed to Explorer as its argument, quoted so that Mono
+        ' keeps its backslashes.
+        Process.Start("explorer.exe", """" & TreeView2.SelectedNode.Tag & """")
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening

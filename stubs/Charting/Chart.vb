@@ -88,7 +88,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Next
             If points.Count = 0 Or max <= 0 Then Exit Sub
             Dim bottom As Integer = Height - 20
-            Dim width As Single = CSng(Width) / points.Count
+            Dim width As Single = CSng(Me.Width) / points.Count
             For i As Integer = 0 To points.Count - 1
                 Dim p As DataPoint = points(i)
                 Dim h As Single = CSng((bottom - 20) * p.YValue / max)
