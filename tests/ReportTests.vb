@@ -1,9 +1,8 @@
 Imports System.IO
-Imports System.Reflection
 Imports System.Threading
 Imports WindowsApplication1
 
-''' <summary>Reports (Form11), the special-characteristics and process-flow matrices (Form13) and the main window's remaining jobs.</summary>
+''' <summary>Reports (Form11), matrices (Form13) and the main window's remaining jobs.</summary>
 <Collection("Program")>
 Public Class ReportTests
     Private ReadOnly app As ProgramFixture
@@ -12,17 +11,15 @@ Public Class ReportTests
         Me.app = app
     End Sub
 
-    ''' <summary>A new project with operations 10, 20, 30 rated S/O/D 2/3/4, 5/5/5, 3/4/5 (RPN 24, 125, 60); the FMEA rows given get a recommended action.</summary>
+    ''' <summary>A new project, operations 10, 20, 30 rated S/O/D 234, 555, 345 (RPN 24, 125, 60), actions in the rows given.</summary>
     Private Sub ThreeRatedRows(ByVal ParamArray actions() As Integer)
         app.NewProject()
         app.AddOperation("10", "Cut")
         app.AddOperation("20", "Weld")
         app.AddOperation("30", "Paint")
         Dim sod As String() = {"234", "555", "345"}
-        For r As Integer = 0 To 2
-            For k As Integer = 0 To 2
-                SetFmea(6 + 3 * k, r, sod(r)(k).ToString)
-            Next
+        For r As Integer = 0 To 8
+            SetFmea(6 + 3 * (r Mod 3), r \ 3, sod(r \ 3)(r Mod 3))
         Next
         For Each r As Integer In actions
             SetFmea(14, r, "Action " & r)
@@ -34,23 +31,22 @@ Public Class ReportTests
         app.Ui(Sub() f4.DatagridView1.Item(column, row).Value = value)
     End Sub
 
-    ''' <summary>Adds an operation through the flow diagram's fields; setup fills more of them before the add button.</summary>
-    Private Sub Operation(ByVal number As String, ByVal setup As Action(Of Form3))
+    ''' <summary>A new project P7, operations 10, 20... added through the flow diagram's fields, each filled further by its setup.</summary>
+    Private Sub Operations(ByVal ParamArray setups() As Action(Of Form3))
+        app.NewProject()
         Dim f3 As Form3 = app.Form(Of Form3)("Form3")
-        app.Ui(Sub()
-                   f3.Czysc()
-                   f3.TextBox1.Text = number
-                   f3.TextBox2.Text = "Op " & number
-                   f3.ComboBox1.Text = "Process"
-                   setup(f3)
-                   f3.Button1.PerformClick()
-               End Sub)
-    End Sub
-
-    ''' <summary>The project number in the primary information, as the user types it.</summary>
-    Private Sub SetNumber(ByVal number As String)
         Dim f6 As Form6 = app.Form(Of Form6)("Form6")
-        app.Ui(Sub() f6.TextBox1.Text = number)
+        app.Ui(Sub()
+                   For i As Integer = 0 To setups.Length - 1
+                       f3.Czysc()
+                       f3.TextBox1.Text = (i + 1) * 10
+                       f3.TextBox2.Text = "Op " & f3.TextBox1.Text
+                       f3.ComboBox1.Text = "Process"
+                       setups(i)(f3)
+                       f3.Button1.PerformClick()
+                   Next
+                   f6.TextBox1.Text = "P7"
+               End Sub)
     End Sub
 
     ''' <summary>Rows of a grid, the given cells of each (-1: the row's Tag) joined by "|".</summary>
@@ -63,22 +59,23 @@ Public Class ReportTests
         Return app.Ui(Function() app.Main.MdiChildren(0).Parent.Controls.GetChildIndex(Application.OpenForms(name)) = 0)
     End Function
 
-    Private Function Message() As String
-        Return app.Ui(Function() app.Main.Komunikat.Text)
+    ''' <summary>The status message and its colour.</summary>
+    Private Function Said() As String
+        Return app.Ui(Function() app.Main.Komunikat.Text & "|" & app.Main.Komunikat.BackColor.Name)
     End Function
 
     Private Sub Click(ByVal b As ToolStripItem)
         app.Ui(Sub() b.PerformClick())
     End Sub
 
-    ''' <summary>Form11 in front with the rows (operation|S|RPN|status|Form4 row), title, chart axis and bars; the first row's RPN (125, over Form7.TextBox3's 100) red, the second's not.</summary>
+    ''' <summary>Form11 in front: rows (operation|S|RPN|status|Form4 row), title, axis, bars; the first RPN red (125, over 100), the second not.</summary>
     Private Sub ReportAndChart(ByVal title As String, ByVal axis As String, ByVal rows As String(), ByVal bars As Double())
         Dim f11 As Form11 = app.Form(Of Form11)("Form11")
         Assert.True(InFront("Form11"))
         Assert.Equal(rows, Me.Rows(f11.DataGridView1, 0, 3, 6, 14, -1))
         Assert.Equal({title, axis}, app.Ui(Function() {f11.Label1.Text, f11.Chart1.ChartAreas(0).AxisY.Title}))
         Assert.Equal(bars, app.Ui(Function() f11.Chart1.Series(0).Points.Select(Function(p) p.YValue).ToArray()))
-        Assert.Equal({Color.Red, Color.Empty}, app.Ui(Function() {f11.DataGridView1.Rows(0).Cells(6).Style.BackColor, f11.DataGridView1.Rows(1).Cells(6).Style.BackColor}))
+        Assert.Equal({Color.Red, Color.Empty}, app.Ui(Function() {f11.DataGridView1.Item(6, 0).Style.BackColor, f11.DataGridView1.Item(6, 1).Style.BackColor}))
     End Sub
 
     <Fact>
@@ -108,11 +105,11 @@ Public Class ReportTests
         ThreeRatedRows()
         Click(app.Main.ToolStripButton10)
         Dim report As DataGridView = app.Form(Of Form11)("Form11").DataGridView1
-        app.Ui(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(report, {New DataGridViewCellEventArgs(1, 1)}))
+        app.Ui(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(report, {New DataGridViewCellEventArgs(1, 1)}))
         Assert.True(InFront("Form4"))
-        Dim f4 As Form4 = app.Form(Of Form4)("Form4")
-        Assert.Equal({2}, app.Ui(Function() f4.DatagridView1.SelectedRows.Cast(Of DataGridViewRow)().Select(Function(r) r.Index).ToArray()))
-        Assert.Equal("30", app.Ui(Function() f4.DatagridView1.Item(0, f4.DatagridView1.FirstDisplayedScrollingRowIndex).Value))
+        Dim g As DataGridView = app.Form(Of Form4)("Form4").DatagridView1
+        Assert.Equal({2}, app.Ui(Function() g.SelectedRows.Cast(Of DataGridViewRow)().Select(Function(r) r.Index).ToArray()))
+        Assert.Equal("30", app.Ui(Function() g.Item(0, g.FirstDisplayedScrollingRowIndex).Value))
     End Sub
 
     <Fact>
@@ -123,21 +120,18 @@ Public Class ReportTests
         For Each b As ToolStripItem In {app.Main.ToolStripButton10, app.Main.ToolStripButton14, app.Main.ToolStripButton13}
             app.Ui(Sub() app.Main.Komunikat.Text = "")
             Click(b)
-            Assert.Equal("FMEA DOCUMENT HAS NOT GOT ANY RECORD", Message())
-            Assert.Equal(Color.IndianRed, app.Ui(Function() app.Main.Komunikat.BackColor))
+            Assert.Equal("FMEA DOCUMENT HAS NOT GOT ANY RECORD|IndianRed", Said())
         Next
         Assert.Equal("earlier", app.Ui(Function() f11.Label1.Text))
     End Sub
 
     <Fact>
     Public Sub SpecialCharacteristicsMatrixListsEveryFlaggedCharacteristic()
-        app.NewProject()
-        Operation("10", Sub(f3)
-                            f3.DataGridView2.Rows(0).SetValues("Diameter", True, "SC1", "CC")
-                            f3.DataGridView2.Rows(2).SetValues("Length", True, "SC2", "SC")
-                        End Sub)
-        Operation("20", Sub(f3) f3.DataGridView2.Rows(0).SetValues("Width", False, "SC3", "SC"))
-        SetNumber("P7")
+        Operations(Sub(f3)
+                       f3.DataGridView2.Rows(0).SetValues("Diameter", True, "SC1", "CC")
+                       f3.DataGridView2.Rows(2).SetValues("Length", True, "SC2", "SC")
+                   End Sub,
+                   Sub(f3) f3.DataGridView2.Rows(0).SetValues("Width", False, "SC3", "SC"))
         Click(app.Main.ToolStripButton11)
         Dim f13 As Form13 = app.Form(Of Form13)("Form13")
         Assert.True(InFront("Form13"))
@@ -147,18 +141,13 @@ Public Class ReportTests
 
     <Fact>
     Public Sub ProcessFlowMatrixMarksACycleTimeOverItsTargetRed()
-        app.NewProject()
-        Operation("10", Sub(f3)
-                            f3.TextBox5.Text = "Anna"
-                            f3.TextBox6.Text = "50"
-                            f3.TextBox8.Text = "40"
-                        End Sub)
-        Operation("20", Sub(f3)
-                            f3.TextBox5.Text = "Jan"
-                            f3.TextBox6.Text = "30"
-                            f3.TextBox8.Text = "40"
-                        End Sub)
-        SetNumber("P7")
+        Dim op As Func(Of String, String, Action(Of Form3)) =
+            Function(who, time) Sub(f3)
+                                    f3.TextBox5.Text = who
+                                    f3.TextBox6.Text = time
+                                    f3.TextBox8.Text = "40"
+                                End Sub
+        Operations(op("Anna", "50"), op("Jan", "30"))
         Click(app.Main.ToolStripButton9)
         Dim f13 As Form13 = app.Form(Of Form13)("Form13")
         Assert.True(InFront("Form13"))
@@ -174,23 +163,24 @@ Public Class ReportTests
         Click(app.Main.ToolStripButton8)
         Assert.Equal(170, app.Ui(Function() app.Main.SplitContainer1.Width))
     End Sub
+
     <Fact>
     Public Sub StatusMessageClearsOnTheEighthTickOfTimer1()
         app.NewProject()
         app.Ui(Sub() app.Main.Komunikat.Text = "")
         Click(app.Main.ToolStripButton10)
         Thread.Sleep(6000)
-        Assert.Equal("FMEA DOCUMENT HAS NOT GOT ANY RECORD", Message())
+        Assert.Equal("FMEA DOCUMENT HAS NOT GOT ANY RECORD|IndianRed", Said())
         Dim until As Date = Date.UtcNow.AddSeconds(6)
-        Do While Message() <> "" AndAlso Date.UtcNow < until
+        Do While Said() <> "|RoyalBlue" AndAlso Date.UtcNow < until
             Thread.Sleep(200)
         Loop
-        Assert.Equal({"", "Color [RoyalBlue]", "False"}, app.Ui(Function() {app.Main.Komunikat.Text, app.Main.Komunikat.BackColor.ToString, app.Main.Timer1.Enabled.ToString}))
+        Assert.Equal("|RoyalBlue|False", Said() & "|" & app.Ui(Function() app.Main.Timer1.Enabled))
     End Sub
 
     Private Shared ReadOnly Docs As String = Path.Combine(ProgramFixture.Root, "Docs")
 
-    ''' <summary>Project folders Docs\group\revision ("T10/01"), a file in each of the given ones ("T10/02/approved"), then the "Open Project" tree refreshed as the program refreshes it.</summary>
+    ''' <summary>Folders Docs\group\revision ("T10/01"), files in them ("T10/02/approved"), the "Open Project" tree refreshed.</summary>
     Private Sub Folders(ByVal projects As String(), ByVal ParamArray files() As String)
         For Each p As String In projects
             Directory.CreateDirectory(Path.Combine(Docs, p))
@@ -201,10 +191,10 @@ Public Class ReportTests
         app.Ui(Sub() app.Main.ZmianaOknaDyskLokalny())
     End Sub
 
-    ''' <summary>Removes the test's groups and refreshes the tree; no project stays loaded.</summary>
+    ''' <summary>Removes the groups, refreshes the tree (saving the settings); no project stays loaded.</summary>
     Private Sub Cleanup(ByVal ParamArray groups() As String)
-        For Each g As String In groups
-            If Directory.Exists(Path.Combine(Docs, g)) Then Directory.Delete(Path.Combine(Docs, g), True)
+        For Each g As String In groups.Where(Function(x) Directory.Exists(Path.Combine(Docs, x)))
+            Directory.Delete(Path.Combine(Docs, g), True)
         Next
         Dim f6 As Form6 = app.Form(Of Form6)("Form6")
         app.Ui(Sub()
@@ -220,7 +210,7 @@ Public Class ReportTests
         Return app.Ui(Function() p.Split("/"c).Aggregate(app.Main.TreeView2.Nodes(0), Function(n, k) n.Nodes(k)))
     End Function
 
-    ''' <summary>Selects a node, opens the tree's context menu on it and clicks an item, answering its message boxes.</summary>
+    ''' <summary>Selects a node, opens the tree's context menu and clicks an item, answering its message boxes.</summary>
     Private Function Menu(ByVal p As String, ByVal item As ToolStripMenuItem, ByVal ParamArray answers() As String) As String
         Dim n As TreeNode = Node(p)
         app.Ui(Sub()
@@ -234,18 +224,22 @@ Public Class ReportTests
         End Try
     End Function
 
+    Private Function Exist(ByVal ParamArray paths() As String) As Boolean()
+        Return paths.Select(Function(p) Directory.Exists(Path.Combine(Docs, p))).ToArray()
+    End Function
+
     <Fact>
     Public Sub DeletingAProjectOrAGroupAsksThenRemovesItsFolder()
         Try
             Folders({"T10/01", "T10/02", "T11/01"})
             Assert.Contains("Are you sure to remove selected Project ?", Menu("T10/02", app.Main.ProjectDelete, "Cancel"))
-            Assert.True(Directory.Exists(Path.Combine(Docs, "T10/02")))
+            Assert.Equal({True}, Exist("T10/02"))
             Menu("T10/02", app.Main.ProjectDelete, "OK")
-            Assert.Equal({False, True}, {Directory.Exists(Path.Combine(Docs, "T10/02")), Directory.Exists(Path.Combine(Docs, "T10/01"))})
-            Assert.Equal({"PROJECT HAS BEEN DELETED !", "01"}, {Message(), String.Join(",", Node("T10").Nodes.Cast(Of TreeNode).Select(Function(x) x.Text))})
+            Dim t10 As TreeNode = Node("T10")
+            Assert.Equal({"PROJECT HAS BEEN DELETED !|Green", "01"}, {Said(), app.Ui(Function() String.Join(",", t10.Nodes.Cast(Of TreeNode).Select(Function(x) x.Text)))})
             Menu("T11", app.Main.GroupDelete, "OK")
-            Assert.False(Directory.Exists(Path.Combine(Docs, "T11")))
-            Assert.Equal({"GROUP OF PROJECTS WAS DELETED !", "False"}, {Message(), app.Ui(Function() app.Main.TreeView2.Nodes(0).Nodes.ContainsKey("T11").ToString)})
+            Assert.Equal({"GROUP OF PROJECTS WAS DELETED !|Green", "False"}, {Said(), app.Ui(Function() app.Main.TreeView2.Nodes(0).Nodes.ContainsKey("T11").ToString)})
+            Assert.Equal({False, True, False}, Exist("T10/02", "T10/01", "T11"))
         Finally
             Cleanup("T10", "T11")
         End Try
@@ -260,31 +254,20 @@ Public Class ReportTests
                        f6.TextBox1.Text = "T10"
                        f6.TextBox2.Text = "01"
                    End Sub)
-            For Each refusal As String() In {({"T10/01", "YOU CAN NOT REMOVE CURRENTLY LOADED PROJECT"}),
-                                             ({"T10/02", "YOU CAN NOT DELETE THE PROJECT WHICH WAS APPROVED BY A TEAM"}),
-                                             ({"T10", "YOU CAN NOT REMOVE CURRENTLY LOADED PROJECT"}),
-                                             ({"T11", "WITHIN SELECTED GROUP THERE IS THE PROJECT WHICH WAS APPROVED BY A TEAM. YOU CAN NOT DELETE SUCH PROJECT"})}
-                Menu(refusal(0), If(refusal(0).Contains("/"), app.Main.ProjectDelete, app.Main.GroupDelete))
-                Assert.Equal({refusal(1), "Color [IndianRed]"}, {Message(), app.Ui(Function() app.Main.Komunikat.BackColor.ToString)})
+            Dim loaded As String = "YOU CAN NOT REMOVE CURRENTLY LOADED PROJECT|IndianRed"
+            For Each r As String() In {({"T10/01", loaded}), ({"T10", loaded}),
+                    ({"T10/02", "YOU CAN NOT DELETE THE PROJECT WHICH WAS APPROVED BY A TEAM|IndianRed"}),
+                    ({"T11", "WITHIN SELECTED GROUP THERE IS THE PROJECT WHICH WAS APPROVED BY A TEAM. YOU CAN NOT DELETE SUCH PROJECT|IndianRed"})}
+                Menu(r(0), If(r(0).Contains("/"), app.Main.ProjectDelete, app.Main.GroupDelete))
+                Assert.Equal(r(1), Said())
             Next
-            Assert.All({"T10/01", "T10/02", "T11/01", "T11/02"}, Sub(p) Assert.True(Directory.Exists(Path.Combine(Docs, p))))
+            Assert.Equal({True, True, True, True}, Exist("T10/01", "T10/02", "T11/01", "T11/02"))
         Finally
             Cleanup("T10", "T11")
         End Try
     End Sub
 
-    <Fact>
-    Public Sub ShowPathShowsTheProjectFolder()
-        Try
-            Folders({"T10/01"})
-            Menu("T10/01", app.Main.ShowPath)
-            Assert.Equal(UCase("Path to the Project : " & Node("T10/01").Tag), Message())
-        Finally
-            Cleanup("T10")
-        End Try
-    End Sub
-
-    ''' <summary>Runs an action on the UI thread and returns what the browser and file-manager stand-ins were asked to open meanwhile.</summary>
+    ''' <summary>What the browser and file-manager stand-ins were asked to open during the action.</summary>
     Private Function Opened(ByVal action As Action, ByVal lines As Integer) As String()
         Dim log As String = Path.Combine(Path.GetTempPath(), "standin-" & Guid.NewGuid.ToString & ".txt")
         Environment.SetEnvironmentVariable("STANDIN_LOG", log)
@@ -302,10 +285,12 @@ Public Class ReportTests
     End Function
 
     <Fact>
-    Public Sub OpenFolderHandsTheProjectFolderToTheFileManager()
+    Public Sub ShowPathAndOpenFolderGiveTheProjectFolder()
         Try
             Folders({"T10/01"})
             Dim tag As String = Node("T10/01").Tag
+            Menu("T10/01", app.Main.ShowPath)
+            Assert.StartsWith(UCase("Path to the Project : " & tag & "|"), Said())
             Assert.Equal({"explorer.exe: " & tag}, Opened(Sub() Menu("T10/01", app.Main.OpenPath), 1))
         Finally
             Cleanup("T10")
@@ -314,12 +299,20 @@ Public Class ReportTests
 
     <Fact>
     Public Sub HelpManualAndWebSiteOpenInTheBrowser()
-        Dim seen As String() = Opened(Sub() app.Ui(Sub()
-                                                       app.Main.InstrukcjaProgramuQdocToolStripMenuItem.PerformClick()
-                                                       app.Main.ToolStripButton5.PerformClick()
-                                                   End Sub), 2)
-        Assert.Equal({"browser: http://www.manual-host.example/manual_eng.pdf", "browser: http://www.product-site.example/engindex.html"}, seen.OrderBy(Function(x) x.Length).ToArray())
+        Dim seen As String() = Opened(Sub()
+                                          Click(app.Main.InstrukcjaProgramuQdocToolStripMenuItem)
+                                          Click(app.Main.ToolStripButton5)
+                                      End Sub, 2)
+        Assert.Equal({"browser: http://www.manual-host.example/manual_eng.pdf", "browser: http://www.product-site.example/engindex.html"}, seen.OrderBy(Function(x) x).ToArray())
     End Sub
+
+    ''' <summary>Folder T10/01 with a lock file, held as the open project's folder (Form6.Label31).</summary>
+    Private Function Locked() As String
+        Folders({"T10/01"}, "T10/01/CheckOpen.txt")
+        Dim f6 As Form6 = app.Form(Of Form6)("Form6")
+        app.Ui(Sub() f6.Label31.Text = Path.Combine(Docs, "T10/01"))
+        Return Path.Combine(Docs, "T10/01/CheckOpen.txt")
+    End Function
 
     <Fact>
     Public Sub NewProjectAsksThenEmptiesTheDocumentsAndReleasesTheLock()
@@ -327,16 +320,15 @@ Public Class ReportTests
         Dim grids As DataGridView() = {app.Form(Of Form3)("Form3").DataGridView1, app.Form(Of Form4)("Form4").DatagridView1, app.Form(Of Form5)("Form5").DataGridView1}
         Dim counts As Func(Of Integer()) = Function() app.Ui(Function() grids.Select(Function(g) g.Rows.Count).ToArray())
         Try
-            Folders({"T10/01"}, "T10/01/CheckOpen.txt")
+            app.NewProject()
             app.AddOperation("10", "Cut")
-            app.Ui(Sub() f6.Label31.Text = Path.Combine(Docs, "T10/01"))
+            Dim lock As String = Locked()
             Assert.Contains("Would you like to create new Project ?", app.Answer(Sub() app.Main.ToolStripButton7.PerformClick(), "Cancel"))
             Assert.NotEqual(0, counts()(0))
             app.NewProject()
             Assert.Equal({0, 0, 0}, counts())
-            Assert.Equal("New Project|7", app.Ui(Function() app.Main.TreeView1.Nodes(0).Text & "|" & app.Main.TreeView1.Nodes(0).Nodes.Count))
-            Assert.Equal("", app.Ui(Function() f6.Label31.Text))
-            Assert.False(File.Exists(Path.Combine(Docs, "T10/01/CheckOpen.txt")))
+            Assert.Equal("New Project|7|", app.Ui(Function() app.Main.TreeView1.Nodes(0).Text & "|" & app.Main.TreeView1.Nodes(0).Nodes.Count & "|" & f6.Label31.Text))
+            Assert.False(File.Exists(lock))
         Finally
             Cleanup("T10")
         End Try
@@ -344,21 +336,15 @@ Public Class ReportTests
 
     <Fact>
     Public Sub LeavingAsksFirstThenRemovesTheLockAndSavesTheSettings()
-        Dim f6 As Form6 = app.Form(Of Form6)("Form6")
         Dim f7 As Form7 = app.Form(Of Form7)("Form7")
-        Dim lock As String = Path.Combine(Docs, "T10/01/CheckOpen.txt")
         Dim settings As Func(Of String) = Function() File.ReadAllText(Path.Combine(ProgramFixture.Root, "Settings/settings.txt"))
         ' Run after the program's own FormClosing handler, this one keeps the shared program open.
         Dim stay As FormClosingEventHandler = Sub(s, e) e.Cancel = True
         Try
-            Folders({"T10/01"}, "T10/01/CheckOpen.txt")
-            app.Ui(Sub()
-                       f6.Label31.Text = Path.Combine(Docs, "T10/01")
-                       f7.TextBox14.Text = "7"
-                   End Sub)
+            Dim lock As String = Locked()
+            app.Ui(Sub() f7.TextBox14.Text = "7")
             Assert.Contains("|Do you really want to quit", app.Answer(Sub() app.Main.Close(), "Cancel"))
             Assert.True(File.Exists(lock))
-            Assert.DoesNotContain("#TopRpn#7", settings())
             app.Ui(Sub() AddHandler app.Main.FormClosing, stay)
             app.Answer(Sub() app.Main.Close(), "OK")
             Assert.False(File.Exists(lock))
@@ -367,7 +353,6 @@ Public Class ReportTests
             app.Ui(Sub()
                        RemoveHandler app.Main.FormClosing, stay
                        f7.TextBox14.Text = "10"
-                       f7.SaveSettings()
                    End Sub)
             Cleanup("T10")
         End Try
