@@ -384,13 +384,13 @@ Partial Class Form7
         '
         'TextBox23
         '
-        Me.TextBox23.Location = New System.Drawing.Point(340, 165)
+        Me.TextBox23.Location = New System.Drawing.Point(340, 140)
         Me.TextBox23.Size = New System.Drawing.Size(150, 20)
         Me.TextBox23.Name = "TextBox23"
         '
         'TextBox24
         '
-        Me.TextBox24.Location = New System.Drawing.Point(340, 190)
+        Me.TextBox24.Location = New System.Drawing.Point(340, 165)
         Me.TextBox24.Size = New System.Drawing.Size(150, 20)
         Me.TextBox24.Name = "TextBox24"
         '
@@ -536,7 +536,7 @@ Partial Class Form7
         'RadioButton1
         '
         Me.RadioButton1.AutoSize = True
-        Me.RadioButton1.Location = New System.Drawing.Point(700, 120)
+        Me.RadioButton1.Location = New System.Drawing.Point(760, 120)
         Me.RadioButton1.Text = "PPM"
         Me.RadioButton1.Name = "RadioButton1"
         '

@@ -141,7 +141,8 @@ Partial Class Form8
         Me.MinimizeBox = False
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Form8"
+        Me.ControlBox = False
+        Me.Text = ""
         Me.TopMost = True
         Me.AcceptButton = Me.Button1
         Me.CancelButton = Me.ButtonTest

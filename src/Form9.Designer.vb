@@ -203,7 +203,8 @@ Partial Class Form9
         Me.MinimizeBox = False
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Form9"
+        Me.ControlBox = False
+        Me.Text = ""
         Me.TopMost = True
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
