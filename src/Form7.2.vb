@@ -45,8 +45,8 @@ Partial Class Form7
             Else
                 Main.Komunikat.Text = UCase("Page Users is not active when you are managing documents from local disc level")
             End If
-            ' Moves back to the first tab instead of showing tab 2.
-            TabControl1.SelectedIndex = 0
+            ' Stays on the tab shown before instead of showing tab 2.
+            e.Cancel = True
         Else
             For i As Integer = 0 To DataGridView2.Rows.Count - 1
                 ' Access needs a grid row whose first cell equals the name in Label17 and whose
@@ -65,7 +65,7 @@ Partial Class Form7
                 Else
                     Main.Komunikat.Text = UCase("You do not have an access to this page")
                 End If
-                TabControl1.SelectedIndex = 0
+                e.Cancel = True
             End If
         End If
 
