@@ -20,13 +20,23 @@ Public Class TeamTests
         c.GetType().GetMethod(metoda, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
+    ''' <summary>
+    ''' Under Mono, the form that Main.TreeView1_AfterSelect maximizes on opening a project keeps resizing
+    ''' until a DoEvents finds the queue empty, which can take longer than app.Ui waits: wait for it here.
+    ''' </summary>
+    Private Sub Uspokoj()
+        Dim r As IAsyncResult = app.Main.BeginInvoke(New MethodInvoker(AddressOf Application.DoEvents))
+        r.AsyncWaitHandle.WaitOne(120000)
+        app.Main.EndInvoke(r)
+    End Sub
+
     Private Function Status() As String
         Return app.Ui(Function() app.Main.Komunikat.Text)
     End Function
 
     ''' <summary>
-    ''' Runs the action in server mode on a temporary shared folder holding the users ADMIN (admin123)
-    ''' and ROOT (test, with the given rights) and the projects P1/01 and P2/01; back to local disk after.
+    ''' Runs the action in server mode on a temporary shared folder holding the users ADMIN (admin123),
+    ''' ROOT (test, with the given rights) and JKOWAL, and the projects P1/01 and P2/01; back to local disk after.
     ''' </summary>
     Private Sub NaSerwerze(ByVal prawaRoot As String, ByVal dzialanie As Action(Of String))
         Dim f7 As Form7 = F(Of Form7)()
@@ -44,16 +54,13 @@ Public Class TeamTests
                     "ROOT|ROB|ROOT|" & app.Main.Encode("test") & "|" & prawaRoot & "|False",
                     "JKOWAL|JAN|KOWAL|" & app.Main.Encode("secret") & "|True|True|True|False"}))
         Try
-            Dim t = Date.Now
             app.NewProject()
-            Console.WriteLine("new " & (Date.Now - t).TotalSeconds) : t = Date.Now
+            Uspokoj()
             app.Ui(Sub()
                        f7.TextBox1.Text = Folder
                        app.Main.ZmianaOknaSerwer()
                    End Sub)
-            Console.WriteLine("serwer " & (Date.Now - t).TotalSeconds) : t = Date.Now
             dzialanie(Folder)
-            Console.WriteLine("body " & (Date.Now - t).TotalSeconds) : t = Date.Now
         Finally
             app.Ui(Sub()
                        f7.TabControl1.SelectedIndex = 0
@@ -61,9 +68,7 @@ Public Class TeamTests
                        f7.TextBox1.Text = Poprzedni
                        app.Main.ZmianaOknaDyskLokalny()
                    End Sub)
-            Dim t = Date.Now
             app.NewProject()
-            Console.WriteLine("end " & (Date.Now - t).TotalSeconds)
             Directory.Delete(Folder, True)
         End Try
     End Sub
@@ -81,26 +86,16 @@ Public Class TeamTests
 
     ''' <summary>Double-clicks a project revision in the tree of projects, answering what it asks.</summary>
     Private Function Otworz(ByVal projekt As String, ByVal ParamArray odpowiedzi() As String) As String
-        Return app.Answer(Sub()
-                              app.Main.TreeView2.SelectedNode = app.Main.TreeView2.Nodes(0).Nodes(projekt).Nodes("01")
-                              Zdarzenie(app.Main.TreeView2, "OnDoubleClick", EventArgs.Empty)
-                          End Sub, odpowiedzi)
+        Otworz = app.Answer(Sub()
+                                app.Main.TreeView2.SelectedNode = app.Main.TreeView2.Nodes(0).Nodes(projekt).Nodes("01")
+                                Zdarzenie(app.Main.TreeView2, "OnDoubleClick", EventArgs.Empty)
+                            End Sub, odpowiedzi)
+        Uspokoj()
     End Function
 
     Private Function Wiersz(ByVal grid As DataGridView) As String()
         Return app.Ui(Function() grid.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray())
     End Function
-
-    <Fact>
-    Public Sub Dbg()
-        For Each k In {0, 1, 0, 3, 0, 5, 1, 3}
-            Dim t = Date.Now
-            app.Ui(Sub() app.Main.TreeView1.SelectedNode = app.Main.TreeView1.Nodes(0).Nodes(k))
-            Console.WriteLine("sel " & k & " " & (Date.Now - t).TotalSeconds) : t = Date.Now
-            app.Ui(Sub() Application.DoEvents())
-            Console.WriteLine("events " & (Date.Now - t).TotalSeconds) : t = Date.Now
-        Next
-    End Sub
 
     <Fact>
     Public Sub HeaderFieldsFeedTheFmeaAndControlPlanHeadersAndTheHistories()
@@ -234,13 +229,13 @@ Public Class TeamTests
                                             app.Ui(Sub() f7.Button6.PerformClick())
                                             Assert.Equal("SELECT ROW FOR EDITING", Status())
                                             app.Ui(Sub()
-                                                       f7.DataGridView2.CurrentCell = f7.DataGridView2.Rows(1).Cells(0)
-                                                       f7.TextBox5.Text = "Robert"
-                                                       f7.CheckBox7.Checked = True
+                                                       f7.DataGridView2.CurrentCell = f7.DataGridView2.Rows(2).Cells(0)
+                                                       f7.TextBox5.Text = "Janusz"
+                                                       f7.CheckBox7.Checked = False
                                                        f7.Button6.PerformClick()
                                                    End Sub)
                                             Assert.Equal("CHANGES HAVE BEEN SAVED", Status())
-                                            Assert.Contains("ROOT|ROBERT|ROOT|" & app.Ui(Function() app.Main.Encode("test")) & "|False|True|False|True", File.ReadAllLines(Path.Combine(folder, "Settings", "data")))
+                                            Assert.Contains("JKOWAL|JANUSZ|KOWAL|" & app.Ui(Function() app.Main.Encode("secret")) & "|True|False|True|False", File.ReadAllLines(Path.Combine(folder, "Settings", "data")))
                                         End Sub)
     End Sub
 
