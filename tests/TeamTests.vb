@@ -20,16 +20,6 @@ Public Class TeamTests
         c.GetType().GetMethod(metoda, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
-    ''' <summary>
-    ''' Under Mono, the form that Main.TreeView1_AfterSelect maximizes on opening a project keeps resizing
-    ''' until a DoEvents finds the queue empty, which can take longer than app.Ui waits: wait for it here.
-    ''' </summary>
-    Private Sub Uspokoj()
-        Dim r As IAsyncResult = app.Main.BeginInvoke(New MethodInvoker(AddressOf Application.DoEvents))
-        r.AsyncWaitHandle.WaitOne(120000)
-        app.Main.EndInvoke(r)
-    End Sub
-
     Private Function Status() As String
         Return app.Ui(Function() app.Main.Komunikat.Text)
     End Function
@@ -55,7 +45,6 @@ Public Class TeamTests
                     "JKOWAL|JAN|KOWAL|" & app.Main.Encode("secret") & "|True|True|True|False"}))
         Try
             app.NewProject()
-            Uspokoj()
             app.Ui(Sub()
                        f7.TextBox1.Text = Folder
                        app.Main.ZmianaOknaSerwer()
@@ -86,11 +75,10 @@ Public Class TeamTests
 
     ''' <summary>Double-clicks a project revision in the tree of projects, answering what it asks.</summary>
     Private Function Otworz(ByVal projekt As String, ByVal ParamArray odpowiedzi() As String) As String
-        Otworz = app.Answer(Sub()
-                                app.Main.TreeView2.SelectedNode = app.Main.TreeView2.Nodes(0).Nodes(projekt).Nodes("01")
-                                Zdarzenie(app.Main.TreeView2, "OnDoubleClick", EventArgs.Empty)
-                            End Sub, odpowiedzi)
-        Uspokoj()
+        Return app.Answer(Sub()
+                              app.Main.TreeView2.SelectedNode = app.Main.TreeView2.Nodes(0).Nodes(projekt).Nodes("01")
+                              Zdarzenie(app.Main.TreeView2, "OnDoubleClick", EventArgs.Empty)
+                          End Sub, odpowiedzi)
     End Function
 
     Private Function Wiersz(ByVal grid As DataGridView) As String()
