@@ -51,6 +51,35 @@ err_:
         Main.ErrLog(Err.Description, "Form6.Naglowek_Zmiana")
     End Sub
 
+    ''' <summary>
+    ''' The number and revision of the open project stand in the titles of the main window's panel,
+    ''' the flow diagram, the FMEA and the control plan, worded as the language switch words them.
+    ''' An empty number leaves the titles of a new project.
+    ''' </summary>
+    Private Sub Numer_Zmiana(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged, TextBox2.TextChanged
+        On Error GoTo err_
+        Dim f3 As Form3 = Application.OpenForms("Form3")
+        Dim f4 As Form4 = Application.OpenForms("Form4")
+        Dim f5 As Form5 = Application.OpenForms("Form5")
+        Dim f7 As Form7 = Application.OpenForms("Form7")
+        Dim Slowa() As String
+
+        If TextBox1.Text = "" Then Exit Sub
+        If f7.CheckBox12.Checked = False Then
+            Slowa = New String() {"Numer: ", "Rewizja: ", "[ Diagram Przebiegu Procesu ] FC_", "[ FMEA Procesu ] FMEA_", "[ Plan Kontroli ] CP_"}
+        Else
+            Slowa = New String() {"Number: ", "Revision: ", "[ Process Flow Diagram ] FC_", "[ Process FMEA ] FMEA_", "[ Process Control Plan ] CP_"}
+        End If
+        Main.ToolStripLabel4.Text = Slowa(0) & TextBox1.Text
+        Main.ToolStripLabel7.Text = Slowa(1) & TextBox2.Text
+        f3.Label1.Text = Slowa(2) & TextBox1.Text & " " & Slowa(1) & TextBox2.Text
+        f4.Label1.Text = Slowa(3) & TextBox1.Text & " " & Slowa(1) & TextBox2.Text
+        f5.Label1.Text = Slowa(4) & TextBox1.Text & " " & Slowa(1) & TextBox2.Text
+        Exit Sub
+err_:
+        Main.ErrLog(Err.Description, "Form6.Numer_Zmiana")
+    End Sub
+
     Private Sub Label13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label13.Click
         Czysc()
     End Sub

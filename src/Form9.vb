@@ -45,8 +45,8 @@ err_:
     ''' <summary>
     ''' Saves every document of the project in Label5 & number\revision (CheckBox1: the same
     ''' number and revision; CheckBox2: the same number, revision from ComboBox1; CheckBox3: the
-    ''' number from TextBox1, revision from ComboBox1), takes the lock, shows the new number and
-    ''' revision in the titles and lists the folder in the "Open Project" tree.
+    ''' number from TextBox1, revision from ComboBox1), takes the lock, gives Form6 the new number and
+    ''' revision (the titles follow them) and lists the folder in the "Open Project" tree.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error GoTo err_
@@ -103,18 +103,6 @@ err_:
 
         f6.TextBox1.Text = Numer
         f6.TextBox2.Text = Rewizja
-        ' Titles worded as the language switch words them.
-        Dim Slowa() As String
-        If f7.CheckBox12.Checked = False Then
-            Slowa = New String() {"Numer: ", "Rewizja: ", "[ Diagram Przebiegu Procesu ] FC_", "[ FMEA Procesu ] FMEA_", "[ Plan Kontroli ] CP_"}
-        Else
-            Slowa = New String() {"Number: ", "Revision: ", "[ Process Flow Diagram ] FC_", "[ Process FMEA ] FMEA_", "[ Process Control Plan ] CP_"}
-        End If
-        Main.ToolStripLabel4.Text = Slowa(0) & Numer
-        Main.ToolStripLabel7.Text = Slowa(1) & Rewizja
-        f3.Label1.Text = Slowa(2) & Numer & " " & Slowa(1) & Rewizja
-        f4.Label1.Text = Slowa(3) & Numer & " " & Slowa(1) & Rewizja
-        f5.Label1.Text = Slowa(4) & Numer & " " & Slowa(1) & Rewizja
         ' Form10 names the history in front, as Main.TreeView1_AfterSelect does.
         Dim Historia As String = "FC_"
         Dim Przod As Integer = f10.Controls.GetChildIndex(f10.DataGridView1)

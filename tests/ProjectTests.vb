@@ -120,7 +120,8 @@ Public Class ProjectTests
 
         Assert.Equal("DOCUMENTS HAVE BEEN LOADED CORRECTLY", app.Ui(Function() app.Main.Komunikat.Text))
         Assert.Equal(before, Documents())
-        Assert.Equal({"P-100", "01"}, app.Ui(Function() {F(Of Form6)("Form6").TextBox1.Text, F(Of Form6)("Form6").TextBox2.Text}))
+        Assert.Equal({"P-100", "01", "Number: P-100", "[ Process FMEA ] FMEA_P-100 Revision: 01"},
+                     app.Ui(Function() {F(Of Form6)("Form6").TextBox1.Text, F(Of Form6)("Form6").TextBox2.Text, app.Main.ToolStripLabel4.Text, F(Of Form4)("Form4").Label1.Text}))
         ' The opened revision stays the selected node of the "Open Project" tree.
         Assert.Same(revision, app.Ui(Function() app.Main.TreeView2.SelectedNode))
         Assert.False(File.Exists(Path.Combine(ProgramFixture.Root, "errLog.txt")))
