@@ -60,17 +60,6 @@ Partial Public Class Form14
         ZaladujDane(Format(DateTimePicker1.Value, "yyyy-MM-dd"), Label2.Text)
     End Sub
 
-    Sub Komunikat(ByVal Kolor As Color, ByVal Pl As String, ByVal En As String)
-        Dim f7 As Form7 = Application.OpenForms("Form7")
-        Main.Komunikat.BackColor = Kolor
-        Main.Timer1.Enabled = True
-        If f7.CheckBox12.Checked = False Then
-            Main.Komunikat.Text = UCase(Pl)
-        Else
-            Main.Komunikat.Text = UCase(En)
-        End If
-    End Sub
-
     ''' <summary>
     ''' Shows the records of the date, the operation's FPY or PPM target (Form3 column 9) and the chart of defects.
     ''' </summary>
@@ -130,13 +119,13 @@ err_:
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         On Error GoTo err_
         If Not IsNumeric(TextBox1.Text) Or Not IsNumeric(TextBox3.Text) Then
-            Komunikat(Color.IndianRed, "Podaj ilość skontrolowaną i ilość błędów", "Enter the quantity controlled and the quantity of defects")
+            Main.Powiadom(Color.IndianRed, "Podaj ilość skontrolowaną i ilość błędów", "Enter the quantity controlled and the quantity of defects")
             Exit Sub
         End If
         Dim Rekordy As List(Of String()) = WczytajDane(NumerOperacji())
         Rekordy.Add(New String() {Format(DateTimePicker1.Value, "yyyy-MM-dd"), ComboBox1.Text, ComboBox2.Text, TextBox3.Text, UCase(CheckBox1.Checked.ToString), TextBox2.Text, NumerOperacji(), "", "", TextBox1.Text})
         ZapiszDane(Rekordy)
-        Komunikat(Color.Green, "Dane zostały dodane", "The data has been added")
+        Main.Powiadom(Color.Green, "Dane zostały dodane", "The data has been added")
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form14.Button2_Click")
@@ -148,13 +137,13 @@ err_:
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         On Error GoTo err_
         If DataGridView3.SelectedRows.Count = 0 Then
-            Komunikat(Color.IndianRed, "Zaznacz dane do usunięcia", "Select the data to delete")
+            Main.Powiadom(Color.IndianRed, "Zaznacz dane do usunięcia", "Select the data to delete")
             Exit Sub
         End If
         Dim Rekordy As List(Of String()) = WczytajDane(NumerOperacji())
         Rekordy.RemoveAt(DataGridView3.SelectedRows(0).Tag)
         ZapiszDane(Rekordy)
-        Komunikat(Color.Green, "Dane zostały usunięte", "The data has been deleted")
+        Main.Powiadom(Color.Green, "Dane zostały usunięte", "The data has been deleted")
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form14.Button4_Click")
@@ -166,7 +155,7 @@ err_:
     Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         On Error GoTo err_
         If DataGridView3.Rows.Count = 0 Then
-            Komunikat(Color.IndianRed, "Brak danych do eksportu", "No data to export")
+            Main.Powiadom(Color.IndianRed, "Brak danych do eksportu", "No data to export")
             Exit Sub
         End If
         Dim ExcelApp As Excel.Application = CreateObject("Excel.Application")
@@ -178,7 +167,7 @@ err_:
             Next
         Next
         ExcelApp.Visible = True
-        Komunikat(Color.Green, "Eksport danych zakończony", "Data export finished")
+        Main.Powiadom(Color.Green, "Eksport danych zakończony", "Data export finished")
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form14.ToolStripButton6_Click")
@@ -208,7 +197,7 @@ err_:
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         On Error GoTo err_
         If TreeView1.SelectedNode Is Nothing OrElse TreeView1.SelectedNode.Index = 6 Then
-            Komunikat(Color.IndianRed, "Wybierz kategorię załącznika", "Select the attachment category")
+            Main.Powiadom(Color.IndianRed, "Wybierz kategorię załącznika", "Select the attachment category")
             Exit Sub
         End If
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
@@ -216,7 +205,7 @@ err_:
         Directory.CreateDirectory(Katalog)
         File.Copy(OpenFileDialog1.FileName, Katalog & "\" & NumerOperacji() & " " & Path.GetFileName(OpenFileDialog1.FileName))
         UpdateAttachmentList()
-        Komunikat(Color.Green, "Załącznik został dodany", "The attachment has been added")
+        Main.Powiadom(Color.Green, "Załącznik został dodany", "The attachment has been added")
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form14.ToolStripButton1_Click")
@@ -241,7 +230,7 @@ err_:
             If Wynik <> DialogResult.OK Then Exit Sub
             File.Delete(Plik)
             PokazZalaczniki()
-            Komunikat(Color.Green, "Załącznik został usunięty", "The attachment has been removed")
+            Main.Powiadom(Color.Green, "Załącznik został usunięty", "The attachment has been removed")
         End If
         Exit Sub
 err_:

@@ -55,7 +55,7 @@ Partial Public Class Form3
         DodajOperacje(DataGridView1.Rows.Count)
         If f7.CheckBox11.Checked Then Sugestie()
         If f7.CheckBox5.Checked Then DodajDoListy()
-        Powiadom(Color.Green, "Operacja została dodana do Diagramu Procesu", "The operation has been added to the Process Flow Diagram")
+        Main.Powiadom(Color.Green, "Operacja została dodana do Diagramu Procesu", "The operation has been added to the Process Flow Diagram")
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form3.Button1.Click")
@@ -177,28 +177,13 @@ err_:
     End Sub
 
     ''' <summary>
-    ''' Status message in Main: green for success, IndianRed for a refusal, Polish or English by
-    ''' Form7.CheckBox12.
-    ''' </summary>
-    Sub Powiadom(ByVal Kolor As Color, ByVal PL As String, ByVal EN As String)
-        Dim f7 As Form7 = Application.OpenForms("Form7")
-        Main.Komunikat.BackColor = Kolor
-        Main.Timer1.Enabled = True
-        If f7.CheckBox12.Checked = False Then
-            Main.Komunikat.Text = UCase(PL)
-        Else
-            Main.Komunikat.Text = UCase(EN)
-        End If
-    End Sub
-
-    ''' <summary>
     ''' True when the number is not empty and no row other than Wiersz uses it; otherwise the
     ''' refusal is shown.
     ''' </summary>
     Function NumerWolny(ByVal Numer As String, ByVal Wiersz As Integer) As Boolean
         Dim w As Integer = WierszOperacji(Numer)
         If Numer <> "" And (w = -1 Or w = Wiersz) Then Return True
-        Powiadom(Color.IndianRed, "Podaj numer operacji, który nie jest jeszcze użyty w Diagramie Procesu", "Enter an operation number which is not used yet in the Process Flow Diagram")
+        Main.Powiadom(Color.IndianRed, "Podaj numer operacji, który nie jest jeszcze użyty w Diagramie Procesu", "Enter an operation number which is not used yet in the Process Flow Diagram")
         Return False
     End Function
 
@@ -273,7 +258,7 @@ err_:
         f4.NumRowAktualizacja()
         f5.NumRowAktualizacja()
         AktualizacjaSC()
-        Powiadom(Color.Green, "Dane operacji zostały zmienione", "The operation data have been changed")
+        Main.Powiadom(Color.Green, "Dane operacji zostały zmienione", "The operation data have been changed")
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form3.ToolStripButton2.Click")
@@ -309,7 +294,7 @@ err_:
         ZmienBlok(f5.DataGridView1, Numer, "", True)
         f4.NumRowAktualizacja()
         f5.NumRowAktualizacja()
-        Powiadom(Color.Green, "Operacja została usunięta z Diagramu Procesu", "The operation has been deleted from the Process Flow Diagram")
+        Main.Powiadom(Color.Green, "Operacja została usunięta z Diagramu Procesu", "The operation has been deleted from the Process Flow Diagram")
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form3.ToolStripButton5.Click")

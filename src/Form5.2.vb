@@ -97,14 +97,14 @@ err_:
         Dim Klucz As String = KluczListy(DataGridView1.CurrentCell.ColumnIndex)
 
         If Wpis = "" Then
-            Komunikuj(Color.IndianRed, UCase("Nie możesz dodać pustej komórki do Listy Wpisów"), UCase("You can not add empty cell to the list"))
+            Main.Powiadom(Color.IndianRed, UCase("Nie możesz dodać pustej komórki do Listy Wpisów"), UCase("You can not add empty cell to the list"))
             Exit Sub
         End If
         If Klucz = "" Then Exit Sub
 
         For r = 0 To Form7.DataGridView1.Rows.Count - 1
             If Form7.DataGridView1.Rows(r).Cells(0).Value = Klucz And Form7.DataGridView1.Rows(r).Cells(1).Value = Wpis Then
-                Komunikuj(Color.IndianRed, UCase("Zaznaczony tekst znajduje się już na Liście Wpisów"), UCase("Selected text exist on the list"))
+                Main.Powiadom(Color.IndianRed, UCase("Zaznaczony tekst znajduje się już na Liście Wpisów"), UCase("Selected text exist on the list"))
                 Exit Sub
             End If
         Next
@@ -112,7 +112,7 @@ err_:
         Form7.DataGridView1.Rows.Add(Klucz, Wpis)
         ' The whole list is written after every add, so the entry is kept for the next session.
         Form9.SaveGridDataInFile(Form7.DataGridView1, Application.StartupPath & "\Settings\Elements.txt")
-        Komunikuj(Color.Green, UCase("Dodano zapis do Listy Wpisów"), UCase("Record was added to the list"))
+        Main.Powiadom(Color.Green, UCase("Dodano zapis do Listy Wpisów"), UCase("Record was added to the list"))
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form5.DodajDoListyWpisówToolStripMenuItem_Click")

@@ -44,13 +44,6 @@ err_:
         Return EN
     End Function
 
-    ''' <summary>Status message in Main.Komunikat on the given colour.</summary>
-    Sub Komunikuj(ByVal Kolor As Color, ByVal PL As String, ByVal EN As String)
-        Main.Komunikat.BackColor = Kolor
-        Main.Timer1.Enabled = True
-        Main.Komunikat.Text = Tekst(PL, EN)
-    End Sub
-
     ''' <summary>Asks OK/Cancel; True unless the user cancels.</summary>
     Function Potwierdz(ByVal PL As String, ByVal TytulPL As String, ByVal EN As String, ByVal TytulEN As String) As Boolean
         Return MessageBox.Show(Tekst(PL, EN), Tekst(TytulPL, TytulEN), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) <> DialogResult.Cancel
@@ -165,7 +158,7 @@ err_:
         Next
         If b = 1 Then
             ' Cutting is refused without a message, as in the FMEA.
-            If Not Wytnij Then Komunikuj(Color.IndianRed, UCase("Nie możesz usunąć jedynego wiersza danej operacji z poziomu tego dokumentu"), UCase("You can not delete the only row for this operation. Go to the Process Flow Diagram to delete operation"))
+            If Not Wytnij Then Main.Powiadom(Color.IndianRed, UCase("Nie możesz usunąć jedynego wiersza danej operacji z poziomu tego dokumentu"), UCase("You can not delete the only row for this operation. Go to the Process Flow Diagram to delete operation"))
             Exit Sub
         End If
 
@@ -203,7 +196,7 @@ err_:
         Dim a As Integer = DataGridView1.CurrentRow.Index + 1
 
         If TabWytnij(0) <> DataGridView1(0, a - 1).Value Then
-            Komunikuj(Color.IndianRed, "Możesz wkleić ten wycięty wiersz tylko do bloku procesu " & TabWytnij(0) & " " & TabWytnij(1), _
+            Main.Powiadom(Color.IndianRed, "Możesz wkleić ten wycięty wiersz tylko do bloku procesu " & TabWytnij(0) & " " & TabWytnij(1), _
                 "You can paste this row only to block of operation " & TabWytnij(0) & " " & TabWytnij(1))
             Exit Sub
         End If

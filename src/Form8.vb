@@ -20,7 +20,7 @@ Partial Public Class Form8
         f3.DodajOperacje(w)
         Main.TreeView1.SelectedNode = Main.TreeView1.Nodes(0).Nodes(1).Nodes(w)
         Hide()
-        f3.Powiadom(Color.Green, "Operacja została wstawiona do Diagramu Procesu", "The operation has been inserted into the Process Flow Diagram")
+        Main.Powiadom(Color.Green, "Operacja została wstawiona do Diagramu Procesu", "The operation has been inserted into the Process Flow Diagram")
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form8.Button1.Click")

@@ -24,4 +24,19 @@ Partial Public Class Main
             Okno.Dock = DockStyle.Fill
         End If
     End Sub
+
+    ''' <summary>
+    ''' Status message: Kolor Green for success, IndianRed for a refusal; Polish or English by
+    ''' Form7.CheckBox12.
+    ''' </summary>
+    Public Sub Powiadom(ByVal Kolor As Color, ByVal PL As String, ByVal EN As String)
+        Dim f7 As Form7 = Application.OpenForms("Form7")
+        Komunikat.BackColor = Kolor
+        Timer1.Enabled = True
+        If f7.CheckBox12.Checked = False Then
+            Komunikat.Text = UCase(PL)
+        Else
+            Komunikat.Text = UCase(EN)
+        End If
+    End Sub
 End Class
