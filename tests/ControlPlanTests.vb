@@ -101,7 +101,7 @@ Public Class ControlPlanTests
         Pick(3, 2)
         app.Ui(Sub() f5.ToolStripButton11.PerformClick())
         Assert.Equal({Row0, Row1, Row2}, Rows())
-        Assert.Equal("You can paste this row only to block of operation 10 Cutting|IndianRed", Status())
+        Assert.Equal("YOU CAN PASTE THIS ROW ONLY TO BLOCK OF OPERATION 10 CUTTING|IndianRed", Status())
         Pick(3, 1)
         app.Ui(Sub() f5.ToolStripButton11.PerformClick())
         Assert.Equal({Row0, Row1, Row0, Row2}, Rows())
