@@ -12,11 +12,7 @@ Partial Public Class Form14
     ''' </summary>
     Function KatalogZalacznikow() As String
         Dim f6 As Form6 = Application.OpenForms("Form6")
-        Dim f7 As Form7 = Application.OpenForms("Form7")
-        If f7.CheckBox3.Checked = True Then
-            Return f7.Label5.Text & "\Attachments\" & f6.TextBox1.Text
-        End If
-        Return f7.TextBox1.Text & "\Attachments\" & f6.TextBox1.Text
+        Return Main.Korzen() & "\Attachments\" & f6.TextBox1.Text
     End Function
 
     ''' <summary>
@@ -216,18 +212,12 @@ err_:
     ''' </summary>
     Private Sub DataGridView2_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellContentClick
         On Error GoTo err_
-        Dim f7 As Form7 = Application.OpenForms("Form7")
         If e.RowIndex < 0 Then Exit Sub
         Dim Plik As String = DataGridView2.Rows(e.RowIndex).Cells(6).Value
         If e.ColumnIndex = 2 Then Process.Start(Plik)
         If e.ColumnIndex = 5 Then
-            Dim Wynik As DialogResult
-            If f7.CheckBox12.Checked = False Then
-                Wynik = MessageBox.Show("Czy chcesz usunąć załącznik " & DataGridView2.Rows(e.RowIndex).Cells(1).Value & " ?", "Usuwanie załącznika", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
-            Else
-                Wynik = MessageBox.Show("Would you like to remove the attachment " & DataGridView2.Rows(e.RowIndex).Cells(1).Value & " ?", "Attachment removing", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
-            End If
-            If Wynik <> DialogResult.OK Then Exit Sub
+            If Not Main.Potwierdz("Czy chcesz usunąć załącznik " & DataGridView2.Rows(e.RowIndex).Cells(1).Value & " ?", "Usuwanie załącznika",
+                                  "Would you like to remove the attachment " & DataGridView2.Rows(e.RowIndex).Cells(1).Value & " ?", "Attachment removing") Then Exit Sub
             File.Delete(Plik)
             PokazZalaczniki()
             Main.Powiadom(Color.Green, "Załącznik został usunięty", "The attachment has been removed")
@@ -245,7 +235,7 @@ err_:
         Dim f3 As Form3 = Application.OpenForms("Form3")
         Dim w As Integer = f3.WierszOperacji(NumerOperacji()) + Krok
         If f3.WierszOperacji(NumerOperacji()) = -1 Or w < 0 Or w > f3.DataGridView1.Rows.Count - 1 Then Exit Sub
-        Main.LoadControls(f3.DataGridView1.Rows(w).Cells(0).Value & " " & f3.DataGridView1.Rows(w).Cells(1).Value, Label1.Text)
+        Main.LoadControls(f3.OpisWiersza(w), Label1.Text)
         If TabControl1.SelectedIndex = 0 Then PokazZalaczniki()
         If TabControl1.SelectedIndex = 2 Then PokazDane()
         Exit Sub

@@ -29,13 +29,7 @@ Partial Public Class Form2
             f6.BringToFront()
         Else
             TextBox2.Text = ""
-            Main.Komunikat.BackColor = Color.IndianRed
-            Main.Timer1.Enabled = True
-            If f7.CheckBox12.Checked = False Then
-                Main.Komunikat.Text = UCase("Niewłaściwe hasło, spróbuj ponownie")
-            Else
-                Main.Komunikat.Text = UCase("Incorrect password, try again")
-            End If
+            Main.Powiadom(Color.IndianRed, "Niewłaściwe hasło, spróbuj ponownie", "Incorrect password, try again")
             TextBox2.Focus()
         End If
         Exit Sub

@@ -153,24 +153,10 @@ err_:
     ''' </summary>
     Private Sub TextBox2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.DoubleClick, TextBox3.DoubleClick, TextBox4.DoubleClick
         On Error GoTo err_
-        Dim f7 As Form7 = Application.OpenForms("Form7")
         Dim k As Integer = Array.IndexOf(PolaList(), sender)
         Dim PL() As String = {"Lista zapisanych operacji, kliknij aby dodać", "Lista zapisanych funkcji, kliknij aby dodać", "Lista zapisanych nazw urządzeń, kliknij aby dodać"}
         Dim EN() As String = {"Recorded operations list, click to add", "Recorded functions list, click to add", "Recorded machines list, click to add"}
-
-        If f7.CheckBox12.Checked = False Then
-            Main.ToolStripLabel5.Text = PL(k)
-        Else
-            Main.ToolStripLabel5.Text = EN(k)
-        End If
-        Main.ListBox1.Items.Clear()
-        Main.ListBox1.Visible = True
-        Main.ToolStripButton12.Visible = True
-        Main.ToolStripLabel5.Visible = True
-        Main.TreeView1.Visible = False
-        For Each Wiersz As DataGridViewRow In f7.DataGridView1.Rows
-            If Wiersz.Cells(0).Value = KluczeList(k) Then Main.ListBox1.Items.Add(Wiersz.Cells(1).Value)
-        Next
+        Main.PokazListe(Main.Tekst(PL(k), EN(k)), KluczeList(k))
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form3.TextBox_DoubleClick")
@@ -204,16 +190,6 @@ err_:
             If OpisWiersza(w) = Wezel.Text Then Return w
         Next
         Return -1
-    End Function
-
-    ''' <summary>
-    ''' The folder of documents and pictures: Form7.Label5 on the local disk, Form7.TextBox1 on the
-    ''' server.
-    ''' </summary>
-    Function Korzen() As String
-        Dim f7 As Form7 = Application.OpenForms("Form7")
-        If f7.CheckBox3.Checked = True Then Return f7.Label5.Text
-        Return f7.TextBox1.Text
     End Function
 
     ''' <summary>
@@ -352,7 +328,7 @@ err_:
         If e.Button <> MouseButtons.Left Then Exit Sub
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim Plik As String = IO.Path.GetFileName(OpenFileDialog1.FileName)
-        Dim Sciezka As String = Korzen() & "\Images\" & Plik
+        Dim Sciezka As String = Main.Korzen() & "\Images\" & Plik
         IO.File.Copy(OpenFileDialog1.FileName, Sciezka, True)
         Dim Strumien As New IO.FileStream(Sciezka, IO.FileMode.Open, IO.FileAccess.Read)
         PictureBox1.Image = Image.FromStream(Strumien)
@@ -390,7 +366,7 @@ err_:
         Dim f6 As Form6 = Application.OpenForms("Form6")
         Dim w As Integer = WierszOperacji(TextBox1.Text)
         If Not TextBox7.Focused Or w = -1 Then Exit Sub
-        IO.File.WriteAllText(Korzen() & "\Docs\" & f6.TextBox1.Text & "\" & f6.TextBox2.Text & "\" & OpisWiersza(w) & ".txt", TextBox7.Text)
+        IO.File.WriteAllText(Main.Korzen() & "\Docs\" & f6.TextBox1.Text & "\" & f6.TextBox2.Text & "\" & OpisWiersza(w) & ".txt", TextBox7.Text)
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form3.TextBox7.TextChanged")

@@ -54,7 +54,7 @@ err_:
         Dim PL() As String = {"Ocena", "", "Częstotliwość", "Metoda", "Dokumentacja", "Plan reakcji"}
         Dim EN() As String = {"Evaluation", "", "Frequency", "Method", "Documentation", "Reaction plan"}
         If Kolumna < 8 Or Kolumna > 13 Then Return ""
-        Nazwa = Tekst("Definiowana lista (" & PL(Kolumna - 8) & ")", "Defined list (" & EN(Kolumna - 8) & ")")
+        Nazwa = Main.Tekst("Definiowana lista (" & PL(Kolumna - 8) & ")", "Defined list (" & EN(Kolumna - 8) & ")")
         Return Klucze(Kolumna - 8)
     End Function
 
@@ -68,22 +68,12 @@ err_:
     ''' <summary>Shows in Main.ListBox1 the entries that Form7 keeps for the current column.</summary>
     Private Sub ListaWpisow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListaWpisow.Click
         On Error GoTo err_
-        Dim Form7 As Form7 = Application.OpenForms("Form7")
         Dim Nazwa As String = ""
         If IsNothing(DataGridView1.CurrentCell) Then Exit Sub
         Dim Klucz As String = KluczListy(DataGridView1.CurrentCell.ColumnIndex, Nazwa)
         If Klucz = "" Then Exit Sub
 
-        Main.ToolStripLabel5.Text = Nazwa
-        Main.ListBox1.Items.Clear()
-        Main.ListBox1.Visible = True
-        Main.ToolStripButton12.Visible = True
-        Main.ToolStripLabel5.Visible = True
-        Main.TreeView1.Visible = False
-        ' In the Form7 grid, column 0 holds the list key and column 1 the entry text.
-        For r = 0 To Form7.DataGridView1.Rows.Count - 1
-            If Form7.DataGridView1.Rows(r).Cells(0).Value = Klucz Then Main.ListBox1.Items.Add(Form7.DataGridView1.Rows(r).Cells(1).Value)
-        Next
+        Main.PokazListe(Nazwa, Klucz)
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form5.ListaWpisow_Click")
@@ -97,14 +87,14 @@ err_:
         Dim Klucz As String = KluczListy(DataGridView1.CurrentCell.ColumnIndex)
 
         If Wpis = "" Then
-            Main.Powiadom(Color.IndianRed, UCase("Nie możesz dodać pustej komórki do Listy Wpisów"), UCase("You can not add empty cell to the list"))
+            Main.Powiadom(Color.IndianRed, "Nie możesz dodać pustej komórki do Listy Wpisów", "You can not add empty cell to the list")
             Exit Sub
         End If
         If Klucz = "" Then Exit Sub
 
         For r = 0 To Form7.DataGridView1.Rows.Count - 1
             If Form7.DataGridView1.Rows(r).Cells(0).Value = Klucz And Form7.DataGridView1.Rows(r).Cells(1).Value = Wpis Then
-                Main.Powiadom(Color.IndianRed, UCase("Zaznaczony tekst znajduje się już na Liście Wpisów"), UCase("Selected text exist on the list"))
+                Main.Powiadom(Color.IndianRed, "Zaznaczony tekst znajduje się już na Liście Wpisów", "Selected text exist on the list")
                 Exit Sub
             End If
         Next
@@ -112,7 +102,7 @@ err_:
         Form7.DataGridView1.Rows.Add(Klucz, Wpis)
         ' The whole list is written after every add, so the entry is kept for the next session.
         Form9.SaveGridDataInFile(Form7.DataGridView1, Application.StartupPath & "\Settings\Elements.txt")
-        Main.Powiadom(Color.Green, UCase("Dodano zapis do Listy Wpisów"), UCase("Record was added to the list"))
+        Main.Powiadom(Color.Green, "Dodano zapis do Listy Wpisów", "Record was added to the list")
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form5.DodajDoListyWpisówToolStripMenuItem_Click")

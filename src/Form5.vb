@@ -37,18 +37,6 @@ err_:
         Main.ErrLog(Err.Description, "Form5.NumRowAktualizacja")
     End Sub
 
-    ''' <summary>The Polish or the English text, as Form7.CheckBox12 chooses (unchecked: Polish).</summary>
-    Function Tekst(ByVal PL As String, ByVal EN As String) As String
-        Dim Form7 As Form7 = Application.OpenForms("Form7")
-        If Form7.CheckBox12.Checked = False Then Return PL
-        Return EN
-    End Function
-
-    ''' <summary>Asks OK/Cancel; True unless the user cancels.</summary>
-    Function Potwierdz(ByVal PL As String, ByVal TytulPL As String, ByVal EN As String, ByVal TytulEN As String) As Boolean
-        Return MessageBox.Show(Tekst(PL, EN), Tekst(TytulPL, TytulEN), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) <> DialogResult.Cancel
-    End Function
-
     ''' <summary>Keeps the current cell in the restore slot and offers to restore it.</summary>
     Sub ZapamietajKomorke()
         DeleteCell(1, 0) = DataGridView1.CurrentCell.Value
@@ -158,7 +146,7 @@ err_:
         Next
         If b = 1 Then
             ' Cutting is refused without a message, as in the FMEA.
-            If Not Wytnij Then Main.Powiadom(Color.IndianRed, UCase("Nie możesz usunąć jedynego wiersza danej operacji z poziomu tego dokumentu"), UCase("You can not delete the only row for this operation. Go to the Process Flow Diagram to delete operation"))
+            If Not Wytnij Then Main.Powiadom(Color.IndianRed, "Nie możesz usunąć jedynego wiersza danej operacji z poziomu tego dokumentu", "You can not delete the only row for this operation. Go to the Process Flow Diagram to delete operation")
             Exit Sub
         End If
 
@@ -231,15 +219,15 @@ err_:
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        If Potwierdz("Czy chcesz wyczyścić komórki zaznaczonego wiersza?", "Czyszczenie wiersza", "Would you like to clear selected row?", "Row clearing") Then CzyscWiersz()
+        If Main.Potwierdz("Czy chcesz wyczyścić komórki zaznaczonego wiersza?", "Czyszczenie wiersza", "Would you like to clear selected row?", "Row clearing") Then CzyscWiersz()
     End Sub
 
     Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
-        If Potwierdz("Czy chcesz usunąć zaznaczony wiersz?", "Usuwanie wiersza", "Would you like to delete selected row?", "Row deleting") Then UsunWiersz(False)
+        If Main.Potwierdz("Czy chcesz usunąć zaznaczony wiersz?", "Usuwanie wiersza", "Would you like to delete selected row?", "Row deleting") Then UsunWiersz(False)
     End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
-        If Potwierdz("Czy chcesz wyciąć zaznaczony wiersz?", "Wycinanie wiersza", "Would you like to cut selected row?", "Row cutting") Then UsunWiersz(True)
+        If Main.Potwierdz("Czy chcesz wyciąć zaznaczony wiersz?", "Wycinanie wiersza", "Would you like to cut selected row?", "Row cutting") Then UsunWiersz(True)
     End Sub
 
 End Class

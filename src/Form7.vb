@@ -386,13 +386,7 @@ L0:
         On Error GoTo L0
         ' The whole grid, as the user edited it, is written to Elements.txt in the startup folder.
         Form9.SaveGridDataInFile(Me.DataGridView1, Application.StartupPath & "\Settings\Elements.txt")
-        Main.Komunikat.BackColor = Color.Green
-        Main.Timer1.Enabled = True
-        If CheckBox12.Checked = False Then
-            Main.Komunikat.Text = UCase("Zmiany wprowadzone na listach zostały zapisane")
-        Else
-            Main.Komunikat.Text = UCase("The lists have been saved")
-        End If
+        Main.Powiadom(Color.Green, "Zmiany wprowadzone na listach zostały zapisane", "The lists have been saved")
         Exit Sub
 L0:
         Main.ErrLog(Err.Description, "Form7.Button2.Click")
