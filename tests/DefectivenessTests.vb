@@ -112,19 +112,7 @@ Public Class DefectivenessTests
         app.Ui(Sub() F14.ToolStripButton1.PerformClick())
         Assert.Equal("SELECT THE ATTACHMENT CATEGORY", app.Ui(Function() app.Main.Komunikat.Text))
         Tree(5)
-        ' Mono's OpenFileDialog is a form in Application.OpenForms: the file name is typed and Open pressed.
-        Dim klik As IAsyncResult = app.Main.BeginInvoke(New Action(Sub() F14.ToolStripButton1.PerformClick()))
-        Dim okno As Form = Nothing
-        For i As Integer = 1 To 200
-            Thread.Sleep(50)
-            okno = app.Ui(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible))
-            If okno IsNot Nothing Then Exit For
-        Next
-        app.Ui(Sub()
-                   okno.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = zrodlo
-                   okno.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-               End Sub)
-        Assert.True(klik.AsyncWaitHandle.WaitOne(30000))
+        Assert.True(app.ChooseFile(Sub() F14.ToolStripButton1.PerformClick(), zrodlo))
         Assert.Equal("report", File.ReadAllText(Plik("Annual Revalidation", "10 report.txt")))
         Assert.Equal({"10 report.txt"}, Kolumna(Function() F14.DataGridView2, 1))
         Assert.Equal("THE ATTACHMENT HAS BEEN ADDED", app.Ui(Function() app.Main.Komunikat.Text))

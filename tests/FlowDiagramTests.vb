@@ -98,11 +98,6 @@ Public Class FlowDiagramTests
                End Sub)
     End Sub
 
-    ''' <summary>Raises a control's protected On... method as the mouse would.</summary>
-    Private Shared Sub Wywolaj(ByVal c As Control, ByVal metoda As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(metoda, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
-    End Sub
-
     Private Const Odmowa As String = "ENTER AN OPERATION NUMBER WHICH IS NOT USED YET IN THE PROCESS FLOW DIAGRAM|IndianRed"
 
     Private Function Komunikat() As String
@@ -164,13 +159,13 @@ Public Class FlowDiagramTests
                                           ({"TextBox3", "Recorded machines list, click to add", "Press"})}
                 Dim tb As TextBox = app.Ui(Function() f3.Controls(pole(0)))
                 Dim lista As String = app.Ui(Function()
-                                                 Wywolaj(tb, "OnDoubleClick", EventArgs.Empty)
+                                                 ProgramFixture.Raise(tb, "OnDoubleClick", EventArgs.Empty)
                                                  Return app.Main.ToolStripLabel5.Text & "|" & String.Join(",", app.Main.ListBox1.Items.Cast(Of Object)) & "|" & app.Main.ListBox1.Visible & app.Main.TreeView1.Visible
                                              End Function)
                 Assert.Equal(pole(1) & "|" & pole(2) & "|TrueFalse", lista)
                 app.Ui(Sub()
                            app.Main.ListBox1.SelectedIndex = 0
-                           Wywolaj(app.Main.ListBox1, "OnDoubleClick", EventArgs.Empty)
+                           ProgramFixture.Raise(app.Main.ListBox1, "OnDoubleClick", EventArgs.Empty)
                        End Sub)
                 Assert.Equal(pole(2) & "|FalseTrue", app.Ui(Function() tb.Text & "|" & app.Main.ListBox1.Visible & app.Main.TreeView1.Visible))
             Next
@@ -264,22 +259,7 @@ Public Class FlowDiagramTests
         End Using
         TrzyOperacje()
         Wybierz("10 Cut")
-        Dim klik As IAsyncResult = app.Main.BeginInvoke(New Action(Sub() Wywolaj(f3.PictureBox1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))))
-        Try
-            Dim okno As Form = Nothing
-            For i As Integer = 1 To 250
-                Thread.Sleep(20)
-                okno = app.Ui(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().FullName.EndsWith("DialogForm") And f.Visible))
-                If okno IsNot Nothing Then Exit For
-            Next
-            app.Ui(Sub()
-                       okno.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = zrodlo
-                       okno.Controls.OfType(Of Button)().First(Function(c) c.Text = "Open").PerformClick()
-                   End Sub)
-            Assert.True(klik.AsyncWaitHandle.WaitOne(10000))
-        Finally
-            app.Ui(Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().FullName.EndsWith("DialogForm")).ToList().ForEach(Sub(f) f.Close()))
-        End Try
+        Assert.True(app.ChooseFile(Sub() ProgramFixture.Raise(f3.PictureBox1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)), zrodlo))
         Assert.True(File.Exists(Path.Combine(ProgramFixture.Root, "Images", "fc3pic.png")))
         Assert.Equal("fc3pic.png|fc3pic.png|True", app.Ui(Function() f3.Label14.Text & "|" & f3.DataGridView1.Rows(0).Cells(7).Value & "|" & (f3.PictureBox1.Image IsNot Nothing)))
         app.Ui(Sub() f3.ToolStripMenuItem1.PerformClick())
@@ -305,7 +285,7 @@ Public Class FlowDiagramTests
             app.Ui(Sub()
                        app.Main.ZmianaOknaDyskLokalny()
                        app.Main.TreeView2.SelectedNode = app.Main.TreeView2.Nodes(0).Nodes("FC3").Nodes("01")
-                       Wywolaj(app.Main.TreeView2, "OnDoubleClick", EventArgs.Empty)
+                       ProgramFixture.Raise(app.Main.TreeView2, "OnDoubleClick", EventArgs.Empty)
                    End Sub)
             Assert.True(app.Ui(Function() f3.TextBox7.Enabled))
             Wybierz("20 Check")
@@ -329,7 +309,7 @@ Public Class FlowDiagramTests
     <Fact>
     Public Sub ClickOnARowSelectsItsOperationInTheTree()
         TrzyOperacje()
-        app.Ui(Sub() Wywolaj(f3.DataGridView1, "OnCellClick", New DataGridViewCellEventArgs(1, 2)))
+        app.Ui(Sub() ProgramFixture.Raise(f3.DataGridView1, "OnCellClick", New DataGridViewCellEventArgs(1, 2)))
         Assert.Equal("30 Move|30|Move", app.Ui(Function() app.Main.TreeView1.SelectedNode.Text & "|" & f3.TextBox1.Text & "|" & f3.TextBox2.Text))
     End Sub
 End Class

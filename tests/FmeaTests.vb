@@ -50,10 +50,6 @@ Public Class FmeaTests
         Return app.Ui(Function() app.Main.Komunikat.Text)
     End Function
 
-    Private Sub Wywolaj(ByVal c As Control, ByVal metoda As String, ByVal e As EventArgs)
-        app.Ui(Sub() c.GetType().GetMethod(metoda, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e}))
-    End Sub
-
     <Fact>
     Public Sub RatingsGiveTheRpnRedFromTheThresholdAndAnEmptyRatingClearsIt()
         Dim f7 As Form7 = app.Form(Of Form7)("Form7")
@@ -85,7 +81,7 @@ Public Class FmeaTests
         For Each c As Integer In {6, 9}
             app.Ui(Sub() app.Main.Komunikat.Text = "")
             Dim r As Rectangle = app.Ui(Function() g.GetCellDisplayRectangle(c, 0, False))
-            Wywolaj(g, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, r.X + 5, r.Y + 5, 0))
+            app.Ui(Sub() ProgramFixture.Raise(g, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, r.X + 5, r.Y + 5, 0)))
             Assert.StartsWith(If(c = 6, "Severity = 9 ", "Occurrence 2 = "), Komunikat())
         Next
     End Sub
@@ -215,7 +211,7 @@ Public Class FmeaTests
         Assert.Same(f4.PictureBox1, naWierzchu())
         app.Ui(Sub() f4.ToolStripButton8.PerformClick())
         Assert.Same(f4.PictureBox2, naWierzchu())
-        Wywolaj(f4.PictureBox2, "OnClick", EventArgs.Empty)
+        app.Ui(Sub() ProgramFixture.Raise(f4.PictureBox2, "OnClick", EventArgs.Empty))
         Assert.Same(g, naWierzchu())
     End Sub
 
@@ -236,7 +232,7 @@ Public Class FmeaTests
     Public Sub CtrlCCtrlVAndDeleteKeysCopyPasteAndEmptyACell()
         Projekt()
         Wpisz(0, 3, "Crack")
-        Dim klawisz = Sub(k As Keys) Wywolaj(g, "OnKeyDown", New KeyEventArgs(k))
+        Dim klawisz = Sub(k As Keys) app.Ui(Sub() ProgramFixture.Raise(g, "OnKeyDown", New KeyEventArgs(k)))
         Na(3, 0)
         klawisz(Keys.Control Or Keys.C)
         Assert.Equal("Crack", app.Ui(Function() Clipboard.GetText()))
@@ -267,7 +263,7 @@ Public Class FmeaTests
             Assert.Contains("Burr", lista)
             Assert.DoesNotContain("Noise", lista)
             app.Ui(Sub() app.Main.ListBox1.SelectedItem = "Burr")
-            Wywolaj(app.Main.ListBox1, "OnDoubleClick", EventArgs.Empty)
+            app.Ui(Sub() ProgramFixture.Raise(app.Main.ListBox1, "OnDoubleClick", EventArgs.Empty))
             Assert.Equal("Burr", Kolumna(8)(0))
             Assert.True(app.Ui(Function() app.Main.TreeView1.Visible))
         Finally

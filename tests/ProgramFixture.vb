@@ -155,6 +155,34 @@ Public NotInheritable Class ProgramFixture
         Return String.Join(vbLf, said)
     End Function
 
+    ''' <summary>Raises a control's protected On... method, as a click, key or mouse would.</summary>
+    Public Shared Sub Raise(ByVal c As Object, ByVal method As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>
+    ''' Runs an action that shows Mono's file dialog (a form in Application.OpenForms), types the
+    ''' path into its file name box and presses Open; true when the action then ended.
+    ''' </summary>
+    Public Function ChooseFile(ByVal action As Action, ByVal path As String) As Boolean
+        Dim call_ As IAsyncResult = _main.BeginInvoke(action)
+        Try
+            Dim box As Form = Nothing
+            For i As Integer = 1 To 250
+                Thread.Sleep(20)
+                box = Ui(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible))
+                If box IsNot Nothing Then Exit For
+            Next
+            Ui(Sub()
+                   box.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                   box.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+               End Sub)
+            Return call_.AsyncWaitHandle.WaitOne(30000)
+        Finally
+            Ui(Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "DialogForm").ToList().ForEach(Sub(f) f.Close()))
+        End Try
+    End Function
+
     ''' <summary>Closes the program, answering its question with OK.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not _thread.IsAlive Then Return

@@ -19,11 +19,6 @@ Public Class ProjectTests
         Return DirectCast(Application.OpenForms(name), T)
     End Function
 
-    ''' <summary>Raises a protected event method of a control (OnClick, OnDoubleClick) as a mouse would.</summary>
-    Private Shared Sub Raise(ByVal c As Control, ByVal method As String)
-        GetType(Control).GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Opens the save dialog from the main tool strip; returns the status message.</summary>
     Private Function OpenDialog() As String
         Return app.Ui(Function()
@@ -115,7 +110,7 @@ Public Class ProjectTests
         Dim revision As TreeNode = app.Ui(Function() app.Main.TreeView2.Nodes(0).Nodes("P-100").Nodes("01"))
         app.Ui(Sub()
                    app.Main.TreeView2.SelectedNode = revision
-                   Raise(app.Main.TreeView2, "OnDoubleClick")
+                   ProgramFixture.Raise(app.Main.TreeView2, "OnDoubleClick", EventArgs.Empty)
                End Sub)
 
         Assert.Equal("DOCUMENTS HAVE BEEN LOADED CORRECTLY", app.Ui(Function() app.Main.Komunikat.Text))
@@ -133,7 +128,7 @@ Public Class ProjectTests
         OpenDialog()
         ' The revision after the current one is preselected; the options exclude each other.
         Assert.True(app.Ui(Function() F9().CheckBox1.Checked AndAlso F9().ComboBox1.Text = "02"))
-        app.Ui(Sub() Raise(F9().CheckBox2, "OnClick"))
+        app.Ui(Sub() ProgramFixture.Raise(F9().CheckBox2, "OnClick", EventArgs.Empty))
         Assert.Equal({False, True, False}, app.Ui(Function() {F9().CheckBox1.Checked, F9().CheckBox2.Checked, F9().CheckBox3.Checked}))
         Assert.Equal("PROJECT DOCUMENTS HAVE BEEN SAVED", Save())
         Assert.True(File.Exists(Path.Combine(Docs("P-200", "02"), "FC.txt")))
@@ -144,12 +139,12 @@ Public Class ProjectTests
         ' Once more onto the revision just saved, then as a new number onto a saved one: both refused.
         OpenDialog()
         app.Ui(Sub()
-                   Raise(F9().CheckBox2, "OnClick")
+                   ProgramFixture.Raise(F9().CheckBox2, "OnClick", EventArgs.Empty)
                    F9().ComboBox1.Text = "01"
                End Sub)
         Assert.Equal("PROJECT P-200 REVISION 01 ALREADY EXISTS, CHOOSE ANOTHER NUMBER OR REVISION", Save())
         app.Ui(Sub()
-                   Raise(F9().CheckBox3, "OnClick")
+                   ProgramFixture.Raise(F9().CheckBox3, "OnClick", EventArgs.Empty)
                    F9().TextBox1.Text = "P-200"
                    F9().ComboBox1.Text = "02"
                End Sub)

@@ -21,15 +21,10 @@ Public Class SettingsTests
         End Function)
     End Function
 
-    ''' <summary>Calls a protected On... method of a control, as the user's mouse or key would; on the UI thread.</summary>
-    Private Shared Sub Zdarzenie(ByVal c As Control, ByVal nazwa As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(nazwa, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
-    End Sub
-
     ''' <summary>True when the field refuses the typed character; on the UI thread.</summary>
     Private Shared Function Odrzuca(ByVal t As TextBox, ByVal znak As Char) As Boolean
         Dim e As New KeyPressEventArgs(znak)
-        Zdarzenie(t, "OnKeyPress", e)
+        ProgramFixture.Raise(t, "OnKeyPress", e)
         Return e.Handled
     End Function
 
@@ -197,7 +192,7 @@ Public Class SettingsTests
         End Function)
         Try
             ' Without a folder the shared option is refused.
-            app.Ui(Sub() Zdarzenie(f7.CheckBox4, "OnClick", EventArgs.Empty))
+            app.Ui(Sub() ProgramFixture.Raise(f7.CheckBox4, "OnClick", EventArgs.Empty))
             Assert.StartsWith("True,False,True,False,", tryb())
             ' The folder is chosen in the dialog of Button3.
             app.Ui(Sub() f7.Dirs.SelectedPath = wspolny)
@@ -212,7 +207,7 @@ Public Class SettingsTests
             Assert.True(klik.AsyncWaitHandle.WaitOne(10000))
             Assert.Equal(wspolny, app.Ui(Function() f7.TextBox1.Text))
 
-            app.Ui(Sub() Zdarzenie(f7.CheckBox4, "OnClick", EventArgs.Empty))
+            app.Ui(Sub() ProgramFixture.Raise(f7.CheckBox4, "OnClick", EventArgs.Empty))
             Assert.Equal("False,True,False,True,Serwer,P1", tryb())
             Assert.All({"Docs", "Images", "Settings"}, Sub(d) Assert.True(Directory.Exists(Path.Combine(wspolny, d)), d))
             Dim uzytkownicy As String() = File.ReadAllLines(Path.Combine(wspolny, "Settings", "data"))
@@ -226,7 +221,7 @@ Public Class SettingsTests
             app.Ui(Sub() app.Main.ToolStripButton4.PerformClick())
             Assert.Equal("False,True,False,True,Serwer,P1", tryb())
             Assert.Equal(2, File.ReadAllLines(Path.Combine(wspolny, "Settings", "data")).Length)
-            app.Ui(Sub() Zdarzenie(f7.CheckBox3, "OnClick", EventArgs.Empty))
+            app.Ui(Sub() ProgramFixture.Raise(f7.CheckBox3, "OnClick", EventArgs.Empty))
             Assert.StartsWith("True,False,True,False,Local Disk", tryb())
         Finally
             app.Ui(Sub()

@@ -15,11 +15,6 @@ Public Class TeamTests
         Return app.Form(Of T)(GetType(T).Name)
     End Function
 
-    ''' <summary>Raises an event of a control through its protected On… method, as a user's action does.</summary>
-    Private Shared Sub Zdarzenie(ByVal c As Object, ByVal metoda As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(metoda, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
     Private Function Status() As String
         Return app.Ui(Function() app.Main.Komunikat.Text)
     End Function
@@ -77,7 +72,7 @@ Public Class TeamTests
     Private Function Otworz(ByVal projekt As String, ByVal ParamArray odpowiedzi() As String) As String
         Return app.Answer(Sub()
                               app.Main.TreeView2.SelectedNode = app.Main.TreeView2.Nodes(0).Nodes(projekt).Nodes("01")
-                              Zdarzenie(app.Main.TreeView2, "OnDoubleClick", EventArgs.Empty)
+                              ProgramFixture.Raise(app.Main.TreeView2, "OnDoubleClick", EventArgs.Empty)
                           End Sub, odpowiedzi)
     End Function
 
@@ -119,7 +114,7 @@ Public Class TeamTests
                    f6.TextBox3.Text = "Bracket"
                    f6.TextBox13.Text = "Anna"
                    f6.CheckBox1.Checked = True
-                   Zdarzenie(f6.Label13, "OnClick", EventArgs.Empty)
+                   ProgramFixture.Raise(f6.Label13, "OnClick", EventArgs.Empty)
                End Sub)
         Assert.Equal({"", "", "", "False"}, app.Ui(Function() {f6.TextBox3.Text, f6.TextBox13.Text, CStr(f5.DataGridView2.Rows(0).Cells(7).Value), CStr(f5.CheckBox1.Checked)}))
     End Sub
@@ -141,7 +136,7 @@ Public Class TeamTests
             app.Answer(Sub() f7.Button9.PerformClick(), "OK")
             Assert.Equal({"ADMIN|", "ROOT|"}, File.ReadAllLines(Path.Combine(Projekt, "approve")))
 
-            app.Ui(Sub() Zdarzenie(f6.Label44, "OnClick", EventArgs.Empty))
+            app.Ui(Sub() ProgramFixture.Raise(f6.Label44, "OnClick", EventArgs.Empty))
             Assert.Equal({"ADMIN|", "ROOT|" & Dzis}, File.ReadAllLines(Path.Combine(Projekt, "approve")))
             Assert.Equal({"NOT APPROVED", "NOT APPROVED", "NOT APPROVED", "", ""}, Stan())
             Assert.False(File.Exists(Path.Combine(Projekt, "approved")))
@@ -149,7 +144,7 @@ Public Class TeamTests
 
             app.Ui(Sub()
                        f7.Label17.Text = "ADMIN"
-                       Zdarzenie(f6.Label44, "OnClick", EventArgs.Empty)
+                       ProgramFixture.Raise(f6.Label44, "OnClick", EventArgs.Empty)
                    End Sub)
             Assert.Equal({"ADMIN|" & Dzis, "ROOT|" & Dzis}, File.ReadAllLines(Path.Combine(Projekt, "approve")))
             Assert.Equal(Dzis, File.ReadAllText(Path.Combine(Projekt, "approved")))
@@ -160,7 +155,7 @@ Public Class TeamTests
             app.NewProject()
             app.Ui(Sub()
                        app.Main.TreeView2.SelectedNode = app.Main.TreeView2.Nodes(0).Nodes("P1").Nodes("01")
-                       Zdarzenie(app.Main.ContextMenuStrip1, "OnOpening", New System.ComponentModel.CancelEventArgs())
+                       ProgramFixture.Raise(app.Main.ContextMenuStrip1, "OnOpening", New System.ComponentModel.CancelEventArgs())
                        app.Main.ProjectDelete.PerformClick()
                    End Sub)
             Assert.Equal("YOU CAN NOT DELETE THE PROJECT WHICH WAS APPROVED BY A TEAM", Status())
@@ -175,7 +170,7 @@ Public Class TeamTests
             Dim Plik As String = Path.Combine(folder, "Docs", "P1", "01", "approve")
             File.WriteAllLines(Plik, {"ADMIN|"})
             Otworz("P1")
-            app.Ui(Sub() Zdarzenie(f6.Label44, "OnClick", EventArgs.Empty))
+            app.Ui(Sub() ProgramFixture.Raise(f6.Label44, "OnClick", EventArgs.Empty))
             Assert.Equal("YOU ARE NOT A MEMBER OF THE APPROVAL TEAM OF THIS PROJECT", Status())
             Assert.Equal({"ADMIN|"}, File.ReadAllLines(Plik))
         End Sub)
@@ -278,7 +273,7 @@ Public Class TeamTests
             app.NewProject()
             Assert.False(File.Exists(Blokada("P2")))
             Otworz("P1")
-            app.Answer(Sub() Zdarzenie(app.Main, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False)), "OK")
+            app.Answer(Sub() ProgramFixture.Raise(app.Main, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False)), "OK")
             Assert.False(File.Exists(Blokada("P1")))
         End Sub)
     End Sub
