@@ -228,7 +228,7 @@ err_:
     End Sub
 
     ''' <summary>
-    ''' Shows the operation before (Krok -1) or after (Krok 1) the shown one in the flow diagram and refreshes the open tab.
+    ''' Shows the operation before (Krok -1) or after (Krok 1) the shown one in the flow diagram; Main.LoadControls refreshes the open tab.
     ''' </summary>
     Sub SasiedniaOperacja(ByVal Krok As Integer)
         On Error GoTo err_
@@ -236,8 +236,6 @@ err_:
         Dim w As Integer = f3.WierszOperacji(NumerOperacji()) + Krok
         If f3.WierszOperacji(NumerOperacji()) = -1 Or w < 0 Or w > f3.DataGridView1.Rows.Count - 1 Then Exit Sub
         Main.LoadControls(f3.OpisWiersza(w), Label1.Text)
-        If TabControl1.SelectedIndex = 0 Then PokazZalaczniki()
-        If TabControl1.SelectedIndex = 2 Then PokazDane()
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form14.SasiedniaOperacja")

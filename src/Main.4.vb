@@ -230,6 +230,9 @@ errormsg:
                 Form14.DataGridView1.Rows(x).HeaderCell.Value = Form14.DataGridView1.Rows.Count.ToString
             End If
         Next
+        ' The open tab of Form14 follows the operation shown.
+        If Form14.TabControl1.SelectedIndex = 0 Then Form14.PokazZalaczniki()
+        If Form14.TabControl1.SelectedIndex = 2 Then Form14.PokazDane()
     End Sub
 
     Public Sub ZmianaOknaDyskLokalny()

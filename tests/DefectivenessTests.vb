@@ -317,4 +317,22 @@ Public Class DefectivenessTests
             Fpy()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub MoreFunctionsShowsAndDeletesTheChosenOperationsRecords()
+        Projekt()
+        Dodaj("2024-03-01", "1", "X", "1", "10")
+        Dodaj("2024-03-02", "1", "A", "1", "10")
+        app.Ui(Sub() F14.ToolStripButton7.PerformClick())
+        Dodaj("2024-03-02", "1", "B", "1", "10")
+        app.Ui(Sub() CType(Application.OpenForms("Form3"), Form3).ToolStrip1.Items("ToolStripButton3").PerformClick())
+        Assert.Equal({"10 Cut", "97.5", "A"}, app.Ui(Function() {F14.Label2.Text, F14.ToolStripLabel2.Text, CStr(F14.DataGridView3.Rows(0).Cells(2).Value)}))
+        app.Ui(Sub()
+                   F14.DataGridView3.Rows(0).Selected = True
+                   F14.Button4.PerformClick()
+               End Sub)
+        Assert.StartsWith("2024-03-01~1~X~", File.ReadAllText(Plik("General", "10.txt")))
+        Assert.Single(File.ReadAllLines(Plik("General", "10.txt")))
+        Assert.StartsWith("2024-03-02~1~B~", File.ReadAllText(Plik("General", "20.txt")))
+    End Sub
 End Class
