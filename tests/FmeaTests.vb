@@ -315,4 +315,19 @@ Public Class FmeaTests
             Array.ForEach(nowe, AddressOf File.Delete)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub EditingAComputedRpnRaisesNoError()
+        Projekt()
+        Wpisz(0, 6, "7", 9, "4", 12, "5", 17, "2", 18, "3", 19, "10")
+        For Each k As Integer In {13, 20}
+            Na(k, 0)
+            app.Ui(Sub()
+                       g.BeginEdit(True)
+                       g.EndEdit()
+                   End Sub)
+        Next
+        Assert.Equal({"140", "60"}, Kolumna(13).Take(1).Concat(Kolumna(20).Take(1)).ToArray())
+        Assert.False(File.Exists(Path.Combine(ProgramFixture.Root, "errLog.txt")))
+    End Sub
 End Class
