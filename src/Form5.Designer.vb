@@ -157,6 +157,8 @@ Partial Class Form5
         'TextBox1
         '
         Me.TextBox1.Size = New System.Drawing.Size(150, 25)
+        ' Mono sizes a tool strip text box by its text (no width when empty); this keeps it usable.
+        Me.TextBox1.TextBox.MinimumSize = New System.Drawing.Size(150, 0)
         Me.TextBox1.Name = "TextBox1"
         '
         'ToolStripButton13

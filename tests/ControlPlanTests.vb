@@ -157,6 +157,18 @@ Public Class ControlPlanTests
         Assert.Equal("Gauge", app.Ui(Function() f5.DataGridView1(8, 1).Value))
     End Sub
 
+    ''' <summary>Clicks the middle of the find box and types the text into the control there, as a user does.</summary>
+    Private Sub Szukaj(ByVal tekst As String)
+        app.Ui(Sub()
+                   Dim b As Rectangle = f5.TextBox1.Bounds
+                   Dim Pole As Control = f5.ToolStrip1.GetChildAtPoint(New Point(b.X + b.Width \ 2, b.Y + b.Height \ 2))
+                   Pole.Focus()
+                   For Each znak As Char In tekst
+                       GetType(TextBox).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Pole, {Message.Create(Pole.Handle, &H102, New IntPtr(AscW(znak)), IntPtr.Zero)})
+                   Next
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub FindAndFindNextSelectVisibleCellsContainingTheText()
         Plan()
@@ -166,7 +178,7 @@ Public Class ControlPlanTests
                End Sub)
         Dim cell As Func(Of String) = Function() app.Ui(Function() f5.DataGridView1.CurrentCell.ColumnIndex & "," & f5.DataGridView1.CurrentCell.RowIndex)
         Try
-            app.Ui(Sub() f5.TextBox1.Text = "gauge")
+            Szukaj("gauge")
             Assert.Equal("8,1", cell())
             app.Ui(Sub() f5.ToolStripButton13.PerformClick())
             Assert.Equal("11,2", cell())
