@@ -3,10 +3,12 @@ Partial Public Class Form9
 
     ''' <summary>
     ''' Writes the grid in the "~" format that the Load_*_new readers take: every cell followed by
-    ''' "~", every row ended by a line break; the new-row placeholder is skipped.
+    ''' "~", every row ended by a line break; the new-row placeholder is skipped. The cell being
+    ''' edited is committed first.
     ''' </summary>
     Public Sub SaveGridDataInFile(ByVal Tabela As DataGridView, ByVal Plik As String)
         On Error GoTo err_
+        Tabela.EndEdit()
         Dim Zapis As New System.IO.StreamWriter(Plik, False)
         For Each Wiersz As DataGridViewRow In Tabela.Rows
             If Not Wiersz.IsNewRow Then
@@ -45,8 +47,8 @@ err_:
     ''' <summary>
     ''' Saves every document of the project in Label5 & number\revision (CheckBox1: the same
     ''' number and revision; CheckBox2: the same number, revision from ComboBox1; CheckBox3: the
-    ''' number from TextBox1, revision from ComboBox1), takes the lock, gives Form6 the new number and
-    ''' revision (the titles follow them) and lists the folder in the "Open Project" tree.
+    ''' number from TextBox1, revision from ComboBox1), takes the lock, enables the notes, gives Form6 the
+    ''' new number and revision (the titles follow them) and lists the folder in the "Open Project" tree.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error GoTo err_
@@ -100,6 +102,9 @@ err_:
                                     f6.TextBox12.Text, f6.TextBox13.Text, f6.TextBox14.Text, f6.TextBox15.Text, f6.TextBox16.Text, f6.TextBox17.Text, f6.TextBox18.Text}
         IO.File.WriteAllText(Folder & "\Header.txt", Join(Naglowek, "|"))
         Main.CheckOpen(Folder, "save")
+        ' The notes can be written, as after opening the project from the tree.
+        f3.TextBox7.Enabled = True
+        f3.TextBox7.BackColor = Color.White
 
         f6.TextBox1.Text = Numer
         f6.TextBox2.Text = Rewizja

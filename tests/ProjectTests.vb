@@ -199,4 +199,33 @@ Public Class ProjectTests
             Directory.Delete(server, True)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TheCellBeingEditedIsSavedWithoutLeavingIt()
+        app.NewProject()
+        app.AddOperation("10", "Cięcie")
+        app.Ui(Sub()
+                   Dim g As DataGridView = F(Of Form4)("Form4").DatagridView1
+                   g.CurrentCell = g(3, 0)
+                   g.BeginEdit(True)
+                   g.EditingControl.Text = "Zadzior"
+               End Sub)
+        OpenDialog()
+        app.Ui(Sub() F9().TextBox1.Text = "P-400")
+        Assert.Equal("PROJECT DOCUMENTS HAVE BEEN SAVED", Save())
+        Assert.StartsWith("10~Cięcie~~Zadzior~", File.ReadAllText(Path.Combine(Docs("P-400", "01"), "PFMEA.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub NotesCanBeWrittenAfterTheFirstSave()
+        SavedProject("P-500")
+        app.Ui(Sub()
+                   Dim f3 As Form3 = F(Of Form3)("Form3")
+                   app.Main.TreeView1.Focus()
+                   app.Main.TreeView1.SelectedNode = app.Main.TreeView1.Nodes(0).Nodes(1).Nodes("10 Cięcie")
+                   f3.TextBox7.Focus()
+                   f3.TextBox7.Text = "Uwaga"
+               End Sub)
+        Assert.Equal("Uwaga", File.ReadAllText(Path.Combine(Docs("P-500", "01"), "10 Cięcie.txt")))
+    End Sub
 End Class
