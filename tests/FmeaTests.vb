@@ -327,7 +327,7 @@ Public Class FmeaTests
                        g.EndEdit()
                    End Sub)
         Next
-        Assert.Equal({"140", "60"}, Kolumna(13).Take(1).Concat(Kolumna(20).Take(1)).ToArray())
+        Assert.Equal({"140", "60"}, app.Ui(Function() {CStr(g(13, 0).Value), CStr(g(20, 0).Value)}))
         Assert.False(File.Exists(Path.Combine(ProgramFixture.Root, "errLog.txt")))
     End Sub
 End Class
