@@ -330,8 +330,8 @@ err_:
         Dim Plik As String = IO.Path.GetFileName(OpenFileDialog1.FileName)
         Dim Sciezka As String = Main.Korzen() & "\Images\" & Plik
         IO.File.Copy(OpenFileDialog1.FileName, Sciezka, True)
-        Dim Strumien As New IO.FileStream(Sciezka, IO.FileMode.Open, IO.FileAccess.Read)
-        PictureBox1.Image = Image.FromStream(Strumien)
+        Dim Strumien As New IO.MemoryStream(IO.File.ReadAllBytes(Sciezka))
+        PictureBox1.Image = New Bitmap(Image.FromStream(Strumien))
         Strumien.Close()
         ZapiszZdjecie(Plik)
         Exit Sub

@@ -316,10 +316,9 @@ ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DatagridView1
                         ' Writing column 13 raises CellValueChanged again, but 13 is not a handled
                         ' case, so there is no recursion.
                         DatagridView1.Item(13, i).Value = CStr(x)
-                        ' The threshold text in Form7 is converted to a number for this
-                        ' comparison, so a non-numeric threshold raises an error that ends in
-                        ' ErrLog. Form7 must be open, or this also fails and is logged.
-                        If x >= Form7.TextBox3.Text Then
+                        ' Val reads the leading number of the threshold text in Form7, as the
+                        ' reports do. Form7 must be open, or this fails and is logged.
+                        If x >= Val(Form7.TextBox3.Text) Then
                             DatagridView1.Item(13, i).Style.BackColor = Color.Red
                             DatagridView1.Item(13, i).Style.ForeColor = Color.White
                             DatagridView1.Item(13, i).Style.SelectionForeColor = Color.Black
@@ -345,7 +344,7 @@ ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DatagridView1
                         x = Int(PN) * Int(SD) * Int(WK)
                         ' Same as above for column 20, which is not a handled case either.
                         DatagridView1.Item(20, i).Value = CStr(x)
-                        If x >= Form7.TextBox3.Text Then
+                        If x >= Val(Form7.TextBox3.Text) Then
                             DatagridView1.Item(20, i).Style.BackColor = Color.Red
                             DatagridView1.Item(20, i).Style.ForeColor = Color.White
                             DatagridView1.Item(20, i).Style.SelectionForeColor = Color.Black

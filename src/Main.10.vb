@@ -22,15 +22,23 @@ Partial Public Class Main
             Dim matchIndex As Integer
             Dim ChangeFlag As Boolean = False
             Dim mylines() As String = File.ReadAllLines(plik)
+            ' Slots that this file leaves unfilled stay empty instead of keeping the previous team.
+            For Each Pole As Label In {F6.Label32, F6.Label33, F6.Label34, F6.Label35, F6.Label36, F6.Label37, F6.Label38, F6.Label39}
+                Pole.Text = ""
+            Next
             For Each line In mylines
                 counter += 1
                 'wyodrebnienie loga z stringa
                 matchIndex = InStr(line, "|")
-                ' InStr returns 0 when there is no "|". Only a line shaped "login|date" is split
-                ' into a login and an approval date, for example "jkowal|2015-03-02".
+                ' InStr returns 0 when there is no "|". A line shaped "login|date" is split into a
+                ' login and an approval date, for example "jkowal|2015-03-02"; any other line is a
+                ' login with no date.
                 If matchIndex <> Nothing Then
                     matchedString = Mid(line, 1, matchIndex - 1)
                     matchedString1 = Mid(line, matchIndex + 1, Len(line) - matchIndex)
+                Else
+                    matchedString = line
+                    matchedString1 = ""
                 End If
                 ' Only the first four lines are used, one per approver slot. Any further lines are
                 ' read but ignored.
@@ -192,9 +200,9 @@ err:    ErrLog(Err.Description, "Form1.ZaladujZespol")
             F3.PictureBox3.Visible = False
         Else
             F3.Label18.Text = CompareTo
-            ' TextBox3 holds the threshold as text and is converted for the comparison. For
-            ' example, a maximum of 120 against "100" shows the icon.
-            If CompareTo >= F7.TextBox3.Text Then F3.PictureBox3.Visible = True Else F3.PictureBox3.Visible = False
+            ' Val reads the leading number of the threshold text, as the reports do. For example,
+            ' a maximum of 120 against "100" shows the icon.
+            If CompareTo >= Val(F7.TextBox3.Text) Then F3.PictureBox3.Visible = True Else F3.PictureBox3.Visible = False
         End If
     End Sub
 

@@ -30,6 +30,8 @@ Partial Public Class Main
         _stream = New StreamReader(response.GetResponseStream())
         ' Reads the whole body into memory at once; an empty body gives an empty string.
         _s = _stream.ReadToEnd()
+        _stream.Close()
+        response.Close()
     End Sub
 
 End Class

@@ -212,6 +212,8 @@ err_:
         ' This runs before ReadSettings, so the tree captions follow whatever CheckBox12 holds at
         ' this moment.
         NowyProjekt()
+        ' English until the settings read below choose otherwise.
+        Form7_.CheckBox12.Checked = True
         Form7_.ReadSettings()
 
         ' NowyProjekt has just built the tree, so node 0 exists.
@@ -232,7 +234,6 @@ err_:
 
         End If
         TreeView2.ExpandAll()
-        Form7_.CheckBox12.Checked = True
         Application.DoEvents()
         Me.WindowState = FormWindowState.Maximized
         Form2_.BringToFront()

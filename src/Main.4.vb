@@ -164,8 +164,10 @@ Partial Public Class Main
 
                     Dim devstream As Object
                     If System.IO.File.Exists(pliczek1 & form3.Label14.Text) Then
-                        devstream = New System.IO.FileStream(pliczek1 & form3.Label14.Text, IO.FileMode.Open, IO.FileAccess.Read)
-                        form3.PictureBox1.Image = System.Drawing.Image.FromStream(devstream)
+                        ' The file is read whole and the picture copied, so neither a bad image nor the
+                        ' picture keeps the file or the closed stream in use.
+                        devstream = New System.IO.MemoryStream(IO.File.ReadAllBytes(pliczek1 & form3.Label14.Text))
+                        form3.PictureBox1.Image = New Bitmap(System.Drawing.Image.FromStream(devstream))
                         devstream.Close()
                     Else
                         form3.PictureBox1.Image = Nothing
@@ -370,8 +372,8 @@ errormsg:
                 form7.DataGridView2.Rows.Add(uzytkownik, "", "", form7.TextBox11.Text, "True", "True", "True", "True")
 
             Else
-                writetext.WriteLine("ADMIN" & "|" & "" & "|" & "" & "|" & Encode("admin123") & "|" & "True" & "|" & "True" & "|" & "True" & "|" & "True")
-                form7.DataGridView2.Rows.Add("ADMIN", "", "", "admin123", "True", "True", "True", "True")
+                writetext.WriteLine("ADMIN" & "|" & "" & "|" & "" & "|" & Encode(My.Settings.HasloAdministratora) & "|" & "True" & "|" & "True" & "|" & "True" & "|" & "True")
+                form7.DataGridView2.Rows.Add("ADMIN", "", "", My.Settings.HasloAdministratora, "True", "True", "True", "True")
 
                 writetext.WriteLine(uzytkownik & "|" & "" & "|" & "" & "|" & Encode(form7.TextBox11.Text) & "|" & "False" & "|" & "False" & "|" & "False" & "|" & "False")
                 form7.DataGridView2.Rows.Add(uzytkownik, "", "", form7.TextBox11.Text, "False", "False", "False", "False")

@@ -62,10 +62,9 @@ Partial Public Class Main
                         frm.DataGridView1.Rows(k).Cells(nic2 - 2).Value = nic3
 
                     Case Else
-                        ' A late-bound comparison with Nothing also treats a cell holding 0 or an
-                        ' empty string as equal, so those cells are skipped and the grid cell
-                        ' keeps its previous value.
-                        If (oSheet.Cells(nic1, nic2).value <> Nothing) Then
+                        ' Empty cells are skipped and the grid cell keeps its previous value; a
+                        ' cell holding 0 is copied.
+                        If (CStr(oSheet.Cells(nic1, nic2).value) <> "") Then
                             ' Text is the displayed, formatted string, while Case 12 uses the raw
                             ' Value.
                             nic3 = CType((oSheet.Cells(nic1, nic2).text), String)
@@ -205,10 +204,12 @@ Partial Public Class Main
         ' GetObject with a path returns that workbook and opens it in Excel if needed.
         oBook = GetObject("c:\temp\zeszyt1.xlsx")
         oSheet = oBook.Worksheets(1)
-        ' An empty A1 leaves Value as Nothing, and ToString then throws.
-        strValue1 = oSheet.Cells(1, 1).Value.ToString
+        ' CStr gives an empty A1 as no text.
+        strValue1 = CStr(oSheet.Cells(1, 1).Value)
 
         MsgBox(strValue1)
+        oBook.Close(False)
+        oExcel.Quit()
 
     End Sub
 
@@ -244,7 +245,7 @@ Partial Public Class Main
         ' carriage return. Lines are split on CR alone, and the leftover LF is removed below.
         Separatory(0) = Environment.NewLine
 
-        Parametry = Linia.Split(Separatory)
+        Parametry = Linia.TrimEnd(ControlChars.Cr, ControlChars.Lf).Split(Separatory)
 
         For Each Parametr In Parametry
             Parametr = Parametr.Replace(vbLf, "")
@@ -346,7 +347,8 @@ Partial Public Class Main
         Exit Sub
 L0:
         ErrLog(Err.Description, "Form1.LoadFcNew")
-        respStream.Close()
+        ' The reader is Nothing when the file could not be opened.
+        If respStream IsNot Nothing Then respStream.Close()
 
     End Sub
 
@@ -373,7 +375,7 @@ L0:
         ReDim Separatory(0)
         Separatory(0) = Environment.NewLine
 
-        Parametry = Linia.Split(Separatory)
+        Parametry = Linia.TrimEnd(ControlChars.Cr, ControlChars.Lf).Split(Separatory)
 
         For Each Parametr In Parametry
             Ile = Ile + 1
@@ -453,7 +455,7 @@ L0:
         Exit Sub
 L0:
         ErrLog(Err.Description, "Form1.LoadCpNew")
-        respStream.Close()
+        If respStream IsNot Nothing Then respStream.Close()
     End Sub
 
     ''' <summary>
@@ -480,7 +482,7 @@ L0:
         ReDim Separatory(0)
         Separatory(0) = Environment.NewLine
 
-        Parametry = Linia.Split(Separatory)
+        Parametry = Linia.TrimEnd(ControlChars.Cr, ControlChars.Lf).Split(Separatory)
 
         For Each Parametr In Parametry
             Ile = Ile + 1
@@ -567,7 +569,7 @@ L0:
         Exit Sub
 L0:
         ErrLog(Err.Description, "Form1.LoadFmeaNew")
-        respStream.Close()
+        If respStream IsNot Nothing Then respStream.Close()
     End Sub
 
     ''' <summary>
@@ -592,7 +594,7 @@ L0:
         ReDim Separatory(0)
         Separatory(0) = Environment.NewLine
 
-        Parametry = Linia.Split(Separatory)
+        Parametry = Linia.TrimEnd(ControlChars.Cr, ControlChars.Lf).Split(Separatory)
 
         For Each Parametr In Parametry
             Parametr = Parametr.Replace(vbLf, "")

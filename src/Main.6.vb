@@ -191,12 +191,14 @@ ErrorHandler:
             For Each slowo In doczyt
                 i = i + 1
 
-                ' Lines are "name|number". A line without "|" reuses the name and number from the
-                ' line before.
+                ' Lines are "name|number". A line without "|" is a name with no number.
                 Plik_PP = InStr(slowo, "|")
                 If Plik_PP <> 0 Then
                     nazwisko = Mid(slowo, 1, Plik_PP - 1)
                     NrRej = Mid(slowo, Plik_PP + 1, Len(slowo) - Plik_PP)
+                Else
+                    nazwisko = slowo
+                    NrRej = ""
                 End If
                 If i = 1 Then
                     If F7.ComboBox1.FindStringExact(nazwisko) > -1 Then

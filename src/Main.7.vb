@@ -182,6 +182,7 @@ Partial Public Class Main
 ' Any runtime error, such as a non-numeric column 13 value, ends here. Rows already added to
 ' Form11 stay.
 ObslugaBledu: ErrLog(Err.Description, "Form1.ToolStripButton10_Click")
+        frm.ResumeLayout()
 
     End Sub
 
@@ -341,6 +342,7 @@ ObslugaBledu: ErrLog(Err.Description, "Form1.ToolStripButton10_Click")
         End If
         Exit Sub
 ObslugaBledu: ErrLog(Err.Description, "Form1.ToolStripButton14_Click")
+        frm.ResumeLayout()
 
     End Sub
 

@@ -75,7 +75,7 @@ Partial Public Class Main
                 Dim OcValue As Object = f10.DatagridView1.Rows(wiersznumer).Cells(9).Value
                 Dim LzValue As Object = f10.DatagridView1.Rows(wiersznumer).Cells(12).Value
                 ' A non-numeric RPN text makes this conversion raise, which ends the whole fill
-                ' through ErrHandler and leaves the list partly built.
+                ' through ErrHandler and leaves the list partly built; the layout is resumed there.
                 Dim RpnValue As Integer = CType(f10.DatagridView1.Rows(wiersznumer).Cells(13).Value, Integer)
                 Dim Zalecenie As String = CType(f10.DatagridView1.Rows(wiersznumer).Cells(14).Value, String)
                 Dim Odpowiedzialny As String = CType(f10.DatagridView1.Rows(wiersznumer).Cells(15).Value, String)
@@ -186,6 +186,7 @@ Partial Public Class Main
         Exit Sub
 ErrHandler:
         ErrLog(Err.Description, "Form1.ToolStripButton13_Click")
+        Me.ResumeLayout()
     End Sub
 
     Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
@@ -386,9 +387,9 @@ ErrHandler:
         For w1 = 0 To f3.DataGridView1.Rows.Count - 1
             Dim z1 As Object = f3.DataGridView1.Rows(w1).Cells(0).Value  'numer opercji
             Dim z2 As Object = f3.DataGridView1.Rows(w1).Cells(1).Value  'nazwa operacji
-            Dim z3 As Object = f3.DataGridView1.Rows(w1).Cells(5).Value 'czas operacji
-            Dim z4 As Object = f3.DataGridView1.Rows(w1).Cells(6).Value 'cel operacji
-            Dim z5 As Object = f3.DataGridView1.Rows(w1).Cells(8).Value 'lider
+            Dim z3 As Object = f3.DataGridView1.Rows(w1).Cells(5).Value 'odpowiedzialny
+            Dim z4 As Object = f3.DataGridView1.Rows(w1).Cells(6).Value 'czas operacji
+            Dim z5 As Object = f3.DataGridView1.Rows(w1).Cells(8).Value 'cel operacji
             Dim z6 As Object = f3.DataGridView1.Rows(w1).Cells(2).Value 'typ
 
             wynik = f13.DataGridView1.Rows.Add(z1, z2, z6, z3, z4, z5)
@@ -507,9 +508,9 @@ ErrHandler:
         For w1 = 0 To f3.DataGridView1.Rows.Count - 1
             Dim z1 As Object = f3.DataGridView1.Rows(w1).Cells(0).Value  'numer opercji
             Dim z2 As Object = f3.DataGridView1.Rows(w1).Cells(1).Value  'nazwa operacji
-            Dim z3 As Object = f3.DataGridView1.Rows(w1).Cells(5).Value  'wynik fpy ucla
-            Dim z4 As Object = f3.DataGridView1.Rows(w1).Cells(6).Value  'cel fpy
-            Dim z5 As Object = f3.DataGridView1.Rows(w1).Cells(8).Value  'lider
+            Dim z3 As Object = f3.DataGridView1.Rows(w1).Cells(5).Value  'odpowiedzialny
+            Dim z4 As Object = f3.DataGridView1.Rows(w1).Cells(6).Value  'czas operacji
+            Dim z5 As Object = f3.DataGridView1.Rows(w1).Cells(8).Value  'cel operacji
             Dim z6 As Object = f3.DataGridView1.Rows(w1).Cells(2).Value  'typ
             Dim z7 As Object = f3.DataGridView1.Rows(w1).Cells(9).Value  'cel ppm
 

@@ -65,6 +65,17 @@ Public Class FmeaTests
                        g.EndEdit()
                    End Sub)
             Assert.Equal({"140", "Red"}, app.Ui(Function() {CStr(g(13, 0).Value), g(13, 0).Style.BackColor.Name}))
+            ' A threshold with text after its number counts by the number, in the FMEA and in the flow diagram's warning.
+            app.Ui(Sub() f7.TextBox3.Text = "150x")
+            Wpisz(0, 12, "4")
+            Assert.Equal("White", app.Ui(Function() g(13, 0).Style.BackColor.Name))
+            Dim f3 As Form3 = app.Form(Of Form3)("Form3")
+            Assert.Equal("112|True", app.Ui(Function()
+                                                 f7.TextBox3.Text = "100x"
+                                                 app.Main.TreeView1.SelectedNode = app.Main.TreeView1.Nodes(0).Nodes(1).Nodes(0)
+                                                 Return f3.Label18.Text & "|" & f3.PictureBox3.Visible
+                                             End Function))
+            app.Ui(Sub() f7.TextBox3.Text = "140")
             Wpisz(0, 12, "4", 17, "2", 18, "3", 19, "10")
             Assert.Equal({"112", "White", "60"}, app.Ui(Function() {CStr(g(13, 0).Value), g(13, 0).Style.BackColor.Name, CStr(g(20, 0).Value)}))
             Wpisz(0, 9, "", 18, "")

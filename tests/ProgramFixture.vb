@@ -21,6 +21,9 @@ Public NotInheritable Class ProgramFixture
         For Each Folder As String In {"Settings", "Docs", "Images", "Attachments", "Temp"}
             If Directory.Exists(Path.Combine(Root, Folder)) Then Directory.Delete(Path.Combine(Root, Folder), True)
         Next
+        ' Settings saved in Polish, as a user may have left them; the tests then switch to English.
+        Directory.CreateDirectory(Path.Combine(Root, "Settings"))
+        File.WriteAllText(Path.Combine(Root, "Settings", "settings.txt"), "#Naglowki#False")
         Dim shown As New ManualResetEventSlim()
         _thread = New Thread(
             Sub()
@@ -41,11 +44,17 @@ Public NotInheritable Class ProgramFixture
         _thread.Start()
         If Not shown.Wait(60000) OrElse _error IsNot Nothing Then Throw New Exception("Main did not start", _error)
         StartLogged = File.Exists(Path.Combine(Root, "errLog.txt"))
+        Dim f7 As WindowsApplication1.Form7 = Form(Of WindowsApplication1.Form7)("Form7")
+        StartedInPolish = Ui(Function() Not f7.CheckBox12.Checked)
+        Ui(Sub() f7.CheckBox12.Checked = True)
         LogIn("test")
     End Sub
 
     ''' <summary>True when the start wrote an entry into errLog.txt.</summary>
     Public ReadOnly StartLogged As Boolean
+
+    ''' <summary>True when the start kept the Polish language of the saved settings.</summary>
+    Public ReadOnly StartedInPolish As Boolean
 
     ''' <summary>The build output: the program's StartupPath.</summary>
     Public Shared ReadOnly Property Root As String

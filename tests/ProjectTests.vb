@@ -108,18 +108,27 @@ Public Class ProjectTests
         app.NewProject()
         Assert.Equal("", app.Ui(Function() Cells(F(Of Form3)("Form3").DataGridView1)))
         Dim revision As TreeNode = app.Ui(Function() app.Main.TreeView2.Nodes(0).Nodes("P-100").Nodes("01"))
-        app.Ui(Sub()
-                   app.Main.TreeView2.SelectedNode = revision
-                   ProgramFixture.Raise(app.Main.TreeView2, "OnDoubleClick", EventArgs.Empty)
-               End Sub)
-
-        Assert.Equal("DOCUMENTS HAVE BEEN LOADED CORRECTLY", app.Ui(Function() app.Main.Komunikat.Text))
+        Dim openRevision As Func(Of String) =
+            Function() app.Ui(Function()
+                                  app.Main.TreeView2.SelectedNode = revision
+                                  ProgramFixture.Raise(app.Main.TreeView2, "OnDoubleClick", EventArgs.Empty)
+                                  Return app.Main.Komunikat.Text
+                              End Function)
+        Assert.Equal("DOCUMENTS HAVE BEEN LOADED CORRECTLY", openRevision())
         Assert.Equal(before, Documents())
         Assert.Equal({"P-100", "01", "Number: P-100", "[ Process FMEA ] FMEA_P-100 Revision: 01"},
                      app.Ui(Function() {F(Of Form6)("Form6").TextBox1.Text, F(Of Form6)("Form6").TextBox2.Text, app.Main.ToolStripLabel4.Text, F(Of Form4)("Form4").Label1.Text}))
         ' The opened revision stays the selected node of the "Open Project" tree.
         Assert.Same(revision, app.Ui(Function() app.Main.TreeView2.SelectedNode))
         Assert.False(File.Exists(Path.Combine(ProgramFixture.Root, "errLog.txt")))
+
+        ' A revision without its documents is not left half open.
+        For Each name As String In {"FC.txt", "PFMEA.txt", "PCP.txt"}
+            File.Delete(Path.Combine(Docs("P-100", "01"), name))
+        Next
+        app.NewProject()
+        Assert.Equal("THE PROBLEM WITH SHARED FOLDER ACCESS OCCURRED, DOCUMENTS HAS NOT BEEN LOADED CORRECTLY! ", openRevision())
+        File.Delete(Path.Combine(ProgramFixture.Root, "errLog.txt"))
     End Sub
 
     <Fact>

@@ -20,6 +20,7 @@ Public Class StartTests
             Assert.Contains(n, names)
         Next
         Assert.False(app.StartLogged, "errLog.txt written at start")
+        Assert.True(app.StartedInPolish, "the start overrode the saved language")
     End Sub
 
     <Fact>

@@ -165,14 +165,18 @@ Public Class TeamTests
 
     <Fact>
     Public Sub SomeoneNotOnTheTeamIsRefusedApproval()
-        Dim f6 As Form6 = F(Of Form6)()
+        Dim f4 As Form4 = F(Of Form4)(), f6 As Form6 = F(Of Form6)()
         NaSerwerze("False|False|False", Sub(folder)
             Dim Plik As String = Path.Combine(folder, "Docs", "P1", "01", "approve")
-            File.WriteAllLines(Plik, {"ADMIN|"})
+            File.WriteAllLines(Plik, {"ADMIN|", "JKOWAL|"})
             Otworz("P1")
             app.Ui(Sub() ProgramFixture.Raise(f6.Label44, "OnClick", EventArgs.Empty))
             Assert.Equal("YOU ARE NOT A MEMBER OF THE APPROVAL TEAM OF THIS PROJECT", Status())
-            Assert.Equal({"ADMIN|"}, File.ReadAllLines(Plik))
+            Assert.Equal({"ADMIN|", "JKOWAL|"}, File.ReadAllLines(Plik))
+            ' Another user has made ROOT the whole team since: the approval shows that team alone.
+            File.WriteAllLines(Plik, {"ROOT|"})
+            app.Ui(Sub() ProgramFixture.Raise(f6.Label44, "OnClick", EventArgs.Empty))
+            Assert.Equal("ROB ROOT,,,", app.Ui(Function() f4.DataGridView2.Rows(0).Cells(6).Value))
         End Sub)
     End Sub
 

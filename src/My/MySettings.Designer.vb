@@ -59,5 +59,14 @@ Namespace My
                 Me("Setting") = value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("admin123")>  _
+        Public ReadOnly Property HasloAdministratora() As String
+            Get
+                Return CType(Me("HasloAdministratora"),String)
+            End Get
+        End Property
     End Class
 End Namespace
