@@ -133,6 +133,9 @@ err:
             If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\Quality Alerts") Then
                 MkDir(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Quality Alerts")
             End If
+            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\Annual Revalidation") Then
+                MkDir(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Annual Revalidation")
+            End If
             If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\Calibration reports") Then
                 MkDir(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Calibration reports")
             End If
@@ -220,9 +223,9 @@ err:
 
                 For Each fi In aryFi
 
-                    ' A file name with no space raises an error here. This stops the loop, so
-                    ' files after it are not listed, while rows already added stay.
+                    ' A file name with no space is all prefix.
                     LW = InStr(fi.Name.ToString, " ")
+                    If LW = 0 Then LW = Len(fi.Name.ToString) + 1
                     txtf = Mid(fi.Name.ToString, 1, LW - 1)
 
                     ' Only files whose name prefix equals the prefix of Label2 are shown in a
@@ -246,6 +249,7 @@ err:
                 For Each fi In aryFi
 
                     LW = InStr(fi.Name.ToString, " ")
+                    If LW = 0 Then LW = Len(fi.Name.ToString) + 1
                     txtf = Mid(fi.Name.ToString, 1, LW - 1)
 
                     If txt = txtf Then
@@ -337,9 +341,9 @@ err:
         ' pass. Checking a name costs one comparison per row of Form3's grid.
         For i = 0 To DataGridView2.Rows.Count - 1
             icol = False
-            ' As in the single-category view, a name without a space raises an error here.
-            ' Colouring then stops, and the rows after it keep their default colour.
+            ' As in the single-category view, a name without a space is all prefix.
             LW = InStr(DataGridView2.Rows(i).Cells(1).Value, " ")
+            If LW = 0 Then LW = Len(DataGridView2.Rows(i).Cells(1).Value) + 1
             txti = Mid(DataGridView2.Rows(i).Cells(1).Value, 1, LW - 1)
             For ii = 0 To Form3.DataGridView1.Rows.Count - 1
                 ' The inner loop does not stop at the first match; icol only needs to become True

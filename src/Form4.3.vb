@@ -409,6 +409,7 @@ Partial Public Class Form4
 L0:
         ' Err.Description is logged together with this method's name as the location.
         Main.ErrLog(Err.Description, "Form4.ExportXlsPdf")
+        If ExcelApp IsNot Nothing Then ExcelApp.Quit()
         ProgressBar1.Visible = False
         ProgressBar1.Value = 0
         TextBox1.Focus()

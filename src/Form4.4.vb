@@ -115,7 +115,7 @@ Error1:
         If DatagridView1.CurrentCell.Value <> "" Then
             ' The value is taken before the edit starts so it can be restored afterwards.
             DeleteCell(1, 0) = DatagridView1.CurrentCell.Value
-            DeleteCell(1, 1) = DatagridView1.CurrentCell.RowIndex
+            DeleteCell(1, 1) = DatagridView1.CurrentRow
             DeleteCell(1, 2) = DatagridView1.CurrentCell.ColumnIndex
             PrzywrocDaneKomorki.Enabled = True
         End If
@@ -132,7 +132,7 @@ Error1:
             ' The value and position are stored before the cell is cleared; storing them
             ' afterwards would save only "".
             DeleteCell(1, 0) = DatagridView1.CurrentCell.Value
-            DeleteCell(1, 1) = DatagridView1.CurrentCell.RowIndex
+            DeleteCell(1, 1) = DatagridView1.CurrentRow
             DeleteCell(1, 2) = DatagridView1.CurrentCell.ColumnIndex
             PrzywrocDaneKomorki.Enabled = True
             DatagridView1.CurrentCell.Value = "" 'Czyszczenie zaznaczonej komórki

@@ -240,7 +240,7 @@ Partial Public Class Form4
             ' Only one restore slot exists in row 1 of DeleteCell. Each paste or delete overwrites
             ' the previous value, so only the most recent change can be restored.
             DeleteCell(1, 0) = DatagridView1.CurrentCell.Value
-            DeleteCell(1, 1) = DatagridView1.CurrentCell.RowIndex
+            DeleteCell(1, 1) = DatagridView1.CurrentRow
             DeleteCell(1, 2) = DatagridView1.CurrentCell.ColumnIndex
             PrzywrocDaneKomorki.Enabled = True
 
@@ -251,9 +251,7 @@ Partial Public Class Form4
         If e.KeyCode = Keys.C And e.Modifiers = Keys.Control Then
             ' Jezeli formularz jest pusty to przerwij
             If DatagridView1.CurrentCell.Value = "" Then GoTo PrzerwijWklejanie
-            ' This copies the first selected cell, which is not necessarily the current cell that
-            ' was checked for emptiness.
-            Clipboard.SetText(DatagridView1.SelectedCells(0).Value.ToString)
+            Clipboard.SetText(DatagridView1.CurrentCell.Value.ToString)
         Else
 PrzerwijWklejanie:
         End If
@@ -263,7 +261,7 @@ PrzerwijWklejanie:
             If Not Kolumna = 0 And Not Kolumna = 1 And Not Kolumna = 2 And Not Kolumna = 13 And Not Kolumna = 20 Then
                 If Not DatagridView1.CurrentCell.RowIndex = -1 Then
                     DeleteCell(1, 0) = DatagridView1.CurrentCell.Value
-                    DeleteCell(1, 1) = DatagridView1.CurrentCell.RowIndex
+                    DeleteCell(1, 1) = DatagridView1.CurrentRow
                     DeleteCell(1, 2) = DatagridView1.CurrentCell.ColumnIndex
                     DatagridView1.CurrentCell.Value = ""
                     PrzywrocDaneKomorki.Enabled = True
@@ -277,10 +275,11 @@ ErrCtrlC:
 
     Private Sub PrzywrocDaneKomorki_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrzywrocDaneKomorki.Click
 
-        ' Writing the old value back raises CellValueChanged, so the RPN for that row is
-        ' recomputed.
-        DatagridView1.Rows(DeleteCell(1, 1)).Cells.Item(DeleteCell(1, 2)).Value = DeleteCell(1, 0)
-        DatagridView1.Rows(DeleteCell(1, 1)).Cells.Item(DeleteCell(1, 2)).Selected = True
+        ' The row itself is kept, so rows inserted or removed since do not move the value to
+        ' another row. Writing the old value back raises CellValueChanged, so the RPN for that
+        ' row is recomputed.
+        DeleteCell(1, 1).Cells.Item(DeleteCell(1, 2)).Value = DeleteCell(1, 0)
+        DeleteCell(1, 1).Cells.Item(DeleteCell(1, 2)).Selected = True
         ' Disabled so the same saved value cannot be restored twice.
         PrzywrocDaneKomorki.Enabled = False
 

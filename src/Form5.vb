@@ -40,7 +40,7 @@ err_:
     ''' <summary>Keeps the current cell in the restore slot and offers to restore it.</summary>
     Sub ZapamietajKomorke()
         DeleteCell(1, 0) = DataGridView1.CurrentCell.Value
-        DeleteCell(1, 1) = DataGridView1.CurrentCell.RowIndex
+        DeleteCell(1, 1) = DataGridView1.CurrentRow
         DeleteCell(1, 2) = DataGridView1.CurrentCell.ColumnIndex
         PrzywrocDaneKomorki.Enabled = True
     End Sub
@@ -76,9 +76,9 @@ err_:
         On Error GoTo err_
         ' Disabled afterwards, so the same value is not restored twice.
         PrzywrocDaneKomorki.Enabled = False
-        DataGridView1(DeleteCell(1, 2), DeleteCell(1, 1)).Value = DeleteCell(1, 0)
-        DataGridView1(DeleteCell(1, 2), DeleteCell(1, 1)).Selected = True
-        DataGridView1.FirstDisplayedScrollingRowIndex = DeleteCell(1, 1)
+        DeleteCell(1, 1).Cells(DeleteCell(1, 2)).Value = DeleteCell(1, 0)
+        DeleteCell(1, 1).Cells(DeleteCell(1, 2)).Selected = True
+        DataGridView1.FirstDisplayedScrollingRowIndex = DeleteCell(1, 1).Index
         Exit Sub
 err_:
         Main.ErrLog(Err.Description, "Form5.PrzywrocDaneKomorki_Click")

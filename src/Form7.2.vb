@@ -179,7 +179,7 @@ On Error GoTo err_
 Exit Sub
 err_:
 Main.ErrLog(Err.Description, "Form7.ReadSettings")
-objReader.Close()
+If objReader IsNot Nothing Then objReader.Close()
     End Sub
 
 End Class

@@ -95,8 +95,9 @@ Partial Public Class Form7
     End Sub
 
     Private Sub DataGridView2_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView2.SelectionChanged
-        ' This copies columns 0–7 of the current row into the edit controls. Columns 4–7 are
-        ' converted to Boolean.
+        ' This copies columns 0–7 of the current row, if there is one, into the edit controls.
+        ' Columns 4–7 are converted to Boolean.
+        If DataGridView2.CurrentRow Is Nothing Then Exit Sub
         Dim i As Integer = DataGridView2.CurrentRow.Index
         TextBox4.Text = DataGridView2.Rows(i).Cells(0).Value
         TextBox5.Text = DataGridView2.Rows(i).Cells(1).Value

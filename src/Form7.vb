@@ -393,9 +393,8 @@ L0:
     End Sub
 
     Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        ' The dialog result is not checked. After Cancel, TextBox1 receives whatever SelectedPath
-        ' already held.
-        Dirs.ShowDialog()
+        ' Cancel leaves the path and the storage mode as they are.
+        If Dirs.ShowDialog() <> DialogResult.OK Then Exit Sub
         Me.TextBox1.Text = Dirs.SelectedPath
         Main.ZmianaOknaDyskLokalny()
     End Sub

@@ -138,6 +138,15 @@ Public Class ControlPlanTests
         app.Ui(Sub() f5.PrzywrocDaneKomorki.PerformClick())
         Assert.Equal({Row0, Row1, Row2}, Rows())
         Assert.False(app.Ui(Function() f5.PrzywrocDaneKomorki.Enabled))
+        ' A row inserted above it since does not move the value into another row.
+        Pick(8, 1)
+        app.Ui(Sub() f5.UsuńToolStripMenuItem.PerformClick())
+        Pick(3, 0)
+        app.Ui(Sub()
+                   f5.ToolStripButton6.PerformClick()
+                   f5.PrzywrocDaneKomorki.PerformClick()
+               End Sub)
+        Assert.Equal({Row0, "10|Cutting|Saw||||||||||||", Row1, Row2}, Rows())
     End Sub
 
     <Fact>

@@ -98,6 +98,8 @@ Public Class DefectivenessTests
         Assert.Equal({"10 a.txt"}, Kolumna(Function() F14.DataGridView2, 1))
         Tree(2)
         Assert.Equal({"10 c.txt"}, Kolumna(Function() F14.DataGridView2, 1))
+        Tree(5)
+        Assert.True(Directory.Exists(Plik("Annual Revalidation")))
         Tree(6)
         Assert.Equal({"10 a.txt", "20 b.txt", "10 c.txt"}, Kolumna(Function() F14.DataGridView2, 1))
         Assert.Equal({"Instructions", "Instructions", "MSA reports"}, Kolumna(Function() F14.DataGridView2, 4))

@@ -237,6 +237,16 @@ Public Class FmeaTests
         app.Ui(Sub() f4.PrzywrocDaneKomorki.PerformClick())
         Assert.Equal("Burr", Kolumna(8)(0))
         Assert.False(app.Ui(Function() f4.PrzywrocDaneKomorki.Enabled))
+        ' A row inserted above it since does not move the value into another row.
+        Wpisz(1, 8, "Dent")
+        Na(8, 1)
+        app.Ui(Sub() f4.UsuńToolStripMenuItem.PerformClick())
+        Na(3, 0)
+        app.Ui(Sub()
+                   f4.ToolStripButton6.PerformClick()
+                   f4.PrzywrocDaneKomorki.PerformClick()
+               End Sub)
+        Assert.Equal({"Burr", Nothing, "Dent"}, Kolumna(8))
     End Sub
 
     <Fact>

@@ -195,16 +195,19 @@ Public Class SettingsTests
             app.Ui(Sub() ProgramFixture.Raise(f7.CheckBox4, "OnClick", EventArgs.Empty))
             Assert.StartsWith("True,False,True,False,", tryb())
             ' The folder is chosen in the dialog of Button3.
-            app.Ui(Sub() f7.Dirs.SelectedPath = wspolny)
-            Dim klik As IAsyncResult = app.Main.BeginInvoke(New Action(Sub() f7.Button3.PerformClick()))
-            Dim okno As Form = Nothing
-            For i As Integer = 1 To 400
-                Threading.Thread.Sleep(50)
-                okno = app.Ui(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = "Browse For Folder"))
-                If okno IsNot Nothing Then Exit For
-            Next
-            app.Ui(Sub() okno.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick())
-            Assert.True(klik.AsyncWaitHandle.WaitOne(10000))
+            Dim wybierz As Action(Of String, String) = Sub(folder, przycisk)
+                app.Ui(Sub() f7.Dirs.SelectedPath = folder)
+                Dim klik As IAsyncResult = app.Main.BeginInvoke(New Action(Sub() f7.Button3.PerformClick()))
+                Dim okno As Form = Nothing
+                For i As Integer = 1 To 400
+                    Threading.Thread.Sleep(50)
+                    okno = app.Ui(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = "Browse For Folder"))
+                    If okno IsNot Nothing Then Exit For
+                Next
+                app.Ui(Sub() okno.Controls.OfType(Of Button).First(Function(b) b.Text = przycisk).PerformClick())
+                Assert.True(klik.AsyncWaitHandle.WaitOne(10000))
+            End Sub
+            wybierz(wspolny, "OK")
             Assert.Equal(wspolny, app.Ui(Function() f7.TextBox1.Text))
 
             app.Ui(Sub() ProgramFixture.Raise(f7.CheckBox4, "OnClick", EventArgs.Empty))
@@ -212,8 +215,11 @@ Public Class SettingsTests
             Assert.All({"Docs", "Images", "Settings"}, Sub(d) Assert.True(Directory.Exists(Path.Combine(wspolny, d)), d))
             Dim uzytkownicy As String() = File.ReadAllLines(Path.Combine(wspolny, "Settings", "data"))
             Assert.Equal({"ADMIN", UCase(Environment.UserName)}, uzytkownicy.Select(Function(l) l.Split("|"c)(0)))
-            Assert.Equal("test", app.Ui(Function() CStr(app.Main.Decode(uzytkownicy(1).Split("|"c)(3)))))
+            Assert.Equal({"admin123", "test"}, app.Ui(Function() uzytkownicy.Select(Function(l) CStr(app.Main.Decode(l.Split("|"c)(3)))).ToArray()))
             Assert.True(ustawione("#Server#True") And ustawione("#ServerPath#" & wspolny))
+            ' Cancel keeps the folder and the shared mode.
+            wybierz("", "Cancel")
+            Assert.Equal(wspolny & "|False,True,False,True,Serwer,P1", app.Ui(Function() f7.TextBox1.Text) & "|" & tryb())
 
             app.Ui(Sub() app.Main.ToolStripButton3.PerformClick())
             Assert.StartsWith("True,False,True,False,Local Disk", tryb())
