@@ -252,8 +252,11 @@ Public Class FmeaTests
     <Fact>
     Public Sub CtrlCCtrlVAndDeleteKeysCopyPasteAndEmptyACell()
         Projekt()
-        Wpisz(0, 3, "Crack")
+        Wpisz(0, 3, "Crack", 6, "7", 9, "4", 12, "5")
         Dim klawisz = Sub(k As Keys) app.Ui(Sub() ProgramFixture.Raise(g, "OnKeyDown", New KeyEventArgs(k)))
+        Na(13, 0)
+        klawisz(Keys.Control Or Keys.C)
+        Assert.Equal("140", app.Ui(Function() Clipboard.GetText()))
         Na(3, 0)
         klawisz(Keys.Control Or Keys.C)
         Assert.Equal("Crack", app.Ui(Function() Clipboard.GetText()))
