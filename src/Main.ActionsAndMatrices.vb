@@ -20,10 +20,10 @@ Partial Public Class Main
         Dim wysokosc As Integer, liczba As Integer
 
 
-        Dim poziom As Int16
+        Dim Czcionka As Int16
 
 
-        Dim f10 As Form4 = CType(Application.OpenForms("Form4"), Form4)
+        Dim f4 As Form4 = CType(Application.OpenForms("Form4"), Form4)
         Dim f7 As Form7 = CType(Application.OpenForms("Form7"), Form7)
         Dim f11 As Form11 = CType(Application.OpenForms("Form11"), Form11)
 
@@ -34,7 +34,7 @@ Partial Public Class Main
 
         ' With an empty FMEA the report window is left untouched. A red status message is shown
         ' instead, and Timer1 is started.
-        If f10.DatagridView1.Rows.Count = 0 Then
+        If f4.DatagridView1.Rows.Count = 0 Then
             Komunikat.BackColor = System.Drawing.Color.IndianRed
             Timer1.Enabled = True
             ' CheckBox12 checked selects English texts, unchecked selects Polish; every handler
@@ -59,35 +59,35 @@ Partial Public Class Main
         f11.DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
 
 
-        For wiersznumer = 0 To f10.DatagridView1.Rows.Count - 1
+        For wiersznumer = 0 To f4.DatagridView1.Rows.Count - 1
 
             ' Only FMEA rows with both a recommended action (cell 14) and an RPN (cell 13) are
             ' copied. Under this late-bound comparison a cell holding an empty string also counts
             ' as empty.
-            If f10.DatagridView1.Rows(wiersznumer).Cells(14).Value <> Nothing And f10.DatagridView1.Rows(wiersznumer).Cells(13).Value <> Nothing Then
+            If f4.DatagridView1.Rows(wiersznumer).Cells(14).Value <> Nothing And f4.DatagridView1.Rows(wiersznumer).Cells(13).Value <> Nothing Then
                 ' liczba counts the copied rows for the title below.
                 liczba = liczba + 1
 
-                Dim Numer As String = CType(f10.DatagridView1.Rows(wiersznumer).Cells(0).Value, String)
-                Dim Operacja As String = CType(f10.DatagridView1.Rows(wiersznumer).Cells(1).Value, String)
-                Dim ProduktOp As String = CType(f10.DatagridView1.Rows(wiersznumer).Cells(3).Value, String)
-                Dim SpcValue As Object = f10.DatagridView1.Rows(wiersznumer).Cells(6).Value
-                Dim OcValue As Object = f10.DatagridView1.Rows(wiersznumer).Cells(9).Value
-                Dim LzValue As Object = f10.DatagridView1.Rows(wiersznumer).Cells(12).Value
+                Dim Numer As String = CType(f4.DatagridView1.Rows(wiersznumer).Cells(0).Value, String)
+                Dim Operacja As String = CType(f4.DatagridView1.Rows(wiersznumer).Cells(1).Value, String)
+                Dim ProduktOp As String = CType(f4.DatagridView1.Rows(wiersznumer).Cells(3).Value, String)
+                Dim SpcValue As Object = f4.DatagridView1.Rows(wiersznumer).Cells(6).Value
+                Dim OcValue As Object = f4.DatagridView1.Rows(wiersznumer).Cells(9).Value
+                Dim LzValue As Object = f4.DatagridView1.Rows(wiersznumer).Cells(12).Value
                 ' A non-numeric RPN text makes this conversion raise, which ends the whole fill
                 ' through ErrHandler and leaves the list partly built; the layout is resumed there.
-                Dim RpnValue As Integer = CType(f10.DatagridView1.Rows(wiersznumer).Cells(13).Value, Integer)
-                Dim Zalecenie As String = CType(f10.DatagridView1.Rows(wiersznumer).Cells(14).Value, String)
-                Dim Odpowiedzialny As String = CType(f10.DatagridView1.Rows(wiersznumer).Cells(15).Value, String)
-                Dim Termin As String = CType(f10.DatagridView1.Rows(wiersznumer).Cells(16).Value, String)
-                Dim Severity As Object = f10.DatagridView1.Rows(wiersznumer).Cells(17).Value
-                Dim Occurrence As Object = f10.DatagridView1.Rows(wiersznumer).Cells(18).Value
-                Dim Detection As Object = f10.DatagridView1.Rows(wiersznumer).Cells(19).Value
-                Dim DataZamkniecia As Object = f10.DatagridView1.Rows(wiersznumer).Cells(20).Value
+                Dim RpnValue As Integer = CType(f4.DatagridView1.Rows(wiersznumer).Cells(13).Value, Integer)
+                Dim Zalecenie As String = CType(f4.DatagridView1.Rows(wiersznumer).Cells(14).Value, String)
+                Dim Odpowiedzialny As String = CType(f4.DatagridView1.Rows(wiersznumer).Cells(15).Value, String)
+                Dim PodjeteDzialania As String = CType(f4.DatagridView1.Rows(wiersznumer).Cells(16).Value, String)
+                Dim Severity As Object = f4.DatagridView1.Rows(wiersznumer).Cells(17).Value
+                Dim Occurrence As Object = f4.DatagridView1.Rows(wiersznumer).Cells(18).Value
+                Dim Detection As Object = f4.DatagridView1.Rows(wiersznumer).Cells(19).Value
+                Dim RpnPoDzialaniach As Object = f4.DatagridView1.Rows(wiersznumer).Cells(20).Value
                 Dim Status As String
 
-                ' A closing date in cell 20 marks the action closed, and no date marks it open.
-                If DataZamkniecia <> Nothing Then
+                ' An RPN after the actions in cell 20 marks the action closed, and none marks it open.
+                If RpnPoDzialaniach <> Nothing Then
                     If f7.CheckBox12.Checked = False Then
                         Status = "Zamknięta"
                     Else
@@ -103,8 +103,8 @@ Partial Public Class Main
 
                 ' The 14 values fill columns 0 to 13. Column 14 holds the status text, and its
                 ' green or yellow colour is set separately.
-                Dim index As Integer = f11.DataGridView1.Rows.Add(Numer, Operacja, ProduktOp, SpcValue, OcValue, LzValue, RpnValue, Zalecenie, Odpowiedzialny, Termin, Severity, Occurrence, Detection, DataZamkniecia)
-                If DataZamkniecia <> Nothing Then
+                Dim index As Integer = f11.DataGridView1.Rows.Add(Numer, Operacja, ProduktOp, SpcValue, OcValue, LzValue, RpnValue, Zalecenie, Odpowiedzialny, PodjeteDzialania, Severity, Occurrence, Detection, RpnPoDzialaniach)
+                If RpnPoDzialaniach <> Nothing Then
                     f11.DataGridView1.Rows(index).Cells(14).Value = Status
                     f11.DataGridView1.Rows(index).Cells(14).Style.BackColor = System.Drawing.Color.Green
                 Else
@@ -145,9 +145,9 @@ Partial Public Class Main
 
         ' With 22 or more rows the point labels use 7 pt, otherwise 10 pt.
         If f11.DataGridView1.Rows.Count - 1 > 20 Then
-            poziom = 7
+            Czcionka = 7
         Else
-            poziom = 10
+            Czcionka = 10
         End If
 
         For w = 0 To f11.DataGridView1.Rows.Count - 1
@@ -157,7 +157,7 @@ Partial Public Class Main
             f11.Chart1.Series(0).IsValueShownAsLabel = True
             ' Point index w matches row index w only because the series was cleared above and
             ' exactly one point is added per row.
-            f11.Chart1.Series(0).Points(w).Font = New Font("Times New Roman", poziom)
+            f11.Chart1.Series(0).Points(w).Font = New Font("Times New Roman", Czcionka)
         Next
 
         f11.Chart1.Update()

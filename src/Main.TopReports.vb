@@ -20,12 +20,12 @@ Partial Public Class Main
         ' and column 1 holds the Form4 row index. A 1001st entry gives an index error, which jumps
         ' to ObslugaBledu.
         Dim TablicaNumerow(1000, 1), i, OD1, OD2, wsk1, wsk2 As Integer
-        Dim Obszar, Blad, Sterowanie, Wykrywalnosc, Detect, RPN As String
-        Dim Severity, Occurence, NrWiersza As Object
+        Dim Numer, Operacja, ProduktOp, Zalecenie, Odpowiedzialny, PodjeteDzialania As String
+        Dim OcValue, LzValue, SpcValue As Object
         Dim ID As Integer
-        Dim Data1, Data2, Status, WydzialID As Object
+        Dim Severity, Occurrence, Detection, RpnPoDzialaniach As Object
         Dim LiczbaDataGridView1Row As Integer
-        Dim IloscWierszyDataGrid1 As Integer
+        Dim wysokosc As Integer
         LicznikTimer = 999
         Form8.Hide()
         Form9.Hide()
@@ -89,53 +89,53 @@ Partial Public Class Main
             If j > wsk1 Then
                 Exit For
             End If
-            Obszar = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(0).Value
-            Blad = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(1).Value
-            Sterowanie = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(3).Value
-            NrWiersza = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(6).Value
-            Severity = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(9).Value
-            Occurence = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(12).Value
+            Numer = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(0).Value
+            Operacja = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(1).Value
+            ProduktOp = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(3).Value
+            SpcValue = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(6).Value
+            OcValue = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(9).Value
+            LzValue = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(12).Value
             ID = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(13).Value
-            Wykrywalnosc = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(14).Value
-            Detect = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(15).Value
-            RPN = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(16).Value
-            Data1 = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(17).Value
-            Data2 = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(18).Value
-            Status = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(19).Value
-            WydzialID = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(20).Value
-            Dim OtartaZamknieta As String = ""
+            Zalecenie = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(14).Value
+            Odpowiedzialny = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(15).Value
+            PodjeteDzialania = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(16).Value
+            Severity = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(17).Value
+            Occurrence = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(18).Value
+            Detection = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(19).Value
+            RpnPoDzialaniach = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(20).Value
+            Dim Status As String = ""
             ' A filled column 20 marks the entry closed. Otherwise it is open.
-            If WydzialID <> Nothing Then
+            If RpnPoDzialaniach <> Nothing Then
                 If Ustawienia.CheckBox12.Checked = False Then
-                    OtartaZamknieta = "Zamknięta"
+                    Status = "Zamknięta"
                 Else
-                    OtartaZamknieta = "Closed"
+                    Status = "Closed"
                 End If
             Else
                 If Ustawienia.CheckBox12.Checked = False Then
-                    OtartaZamknieta = "Otwarta"
+                    Status = "Otwarta"
                 Else
-                    OtartaZamknieta = "Open"
+                    Status = "Open"
                 End If
             End If
             ' Rows.Add fills Form11 columns 0 to 13 in this order, so column 6 holds the key and
             ' column 3 holds the Form4 column 6 value. The status goes into column 14 separately.
-            LiczbaDataGridView1Row = frm.DataGridView1.Rows.Add(Obszar, Blad, Sterowanie, NrWiersza, Severity, Occurence, ID, Wykrywalnosc, Detect, RPN, Data1, Data2, Status, WydzialID)
-            If WydzialID <> Nothing Then
-                frm.DataGridView1.Rows(LiczbaDataGridView1Row).Cells(14).Value = OtartaZamknieta
+            LiczbaDataGridView1Row = frm.DataGridView1.Rows.Add(Numer, Operacja, ProduktOp, SpcValue, OcValue, LzValue, ID, Zalecenie, Odpowiedzialny, PodjeteDzialania, Severity, Occurrence, Detection, RpnPoDzialaniach)
+            If RpnPoDzialaniach <> Nothing Then
+                frm.DataGridView1.Rows(LiczbaDataGridView1Row).Cells(14).Value = Status
                 frm.DataGridView1.Rows(LiczbaDataGridView1Row).Cells(14).Style.BackColor = Color.Green
             Else
                 ' When columns 20 and 14 are both empty, the status cell stays blank and
                 ' uncoloured.
-                If Wykrywalnosc <> Nothing Then
-                    frm.DataGridView1.Rows(LiczbaDataGridView1Row).Cells(14).Value = OtartaZamknieta
+                If Zalecenie <> Nothing Then
+                    frm.DataGridView1.Rows(LiczbaDataGridView1Row).Cells(14).Value = Status
                     frm.DataGridView1.Rows(LiczbaDataGridView1Row).Cells(14).Style.BackColor = Color.Yellow
                 End If
             End If
             ' While AllCells autosizing is on, this records the tallest row so every row can be
             ' given that height later.
-            If frm.DataGridView1.Rows(LiczbaDataGridView1Row).Height > IloscWierszyDataGrid1 Then
-                IloscWierszyDataGrid1 = frm.DataGridView1.Rows(LiczbaDataGridView1Row).Height
+            If frm.DataGridView1.Rows(LiczbaDataGridView1Row).Height > wysokosc Then
+                wysokosc = frm.DataGridView1.Rows(LiczbaDataGridView1Row).Height
             End If
             ' Tag keeps the Form4 row index of this entry.
             frm.DataGridView1.Rows(LiczbaDataGridView1Row).Tag = TablicaNumerow(j, 1)
@@ -162,7 +162,7 @@ Partial Public Class Main
         ' Points were cleared above, so point R matches grid row R. This makes Points(R) address
         ' the point just added.
         For R = 0 To frm.DataGridView1.Rows.Count - 1
-            frm.DataGridView1.Rows(R).Height = IloscWierszyDataGrid1
+            frm.DataGridView1.Rows(R).Height = wysokosc
             frm.Chart1.Series(0).Points.AddXY(frm.DataGridView1.Item(1, R).Value, frm.DataGridView1.Item(6, R).Value)
             frm.Chart1.Series(0).IsValueShownAsLabel = True
             frm.Chart1.Series(0).Points(R).Font = New System.Drawing.Font("Times New Roman", Czcionka)
@@ -198,12 +198,12 @@ ObslugaBledu: ErrLog(Err.Description, "Form1.ToolStripButton10_Click")
 
         Dim frm As Form11 = Application.OpenForms.Item("Form11")
         Dim TablicaNumerow(1000, 1), i, OD1, OD2, wsk1, wsk2 As Integer
-        Dim Obszar, Blad, Sterowanie, Wykrywalnosc, Detect, RPN As String
-        Dim Severity, Occurence, NrWiersza As Object
+        Dim Numer, Operacja, ProduktOp, Zalecenie, Odpowiedzialny, PodjeteDzialania As String
+        Dim OcValue, LzValue, SpcValue As Object
         Dim ID As Integer
-        Dim Data1, Data2, Status, WydzialID As Object
+        Dim Severity, Occurrence, Detection, RpnPoDzialaniach As Object
         Dim LiczbaDataGridView1Row As Integer
-        Dim IloscWierszyDataGrid1 As Integer
+        Dim wysokosc As Integer
         LicznikTimer = 999
         Form8.Hide()
         Form9.Hide()
@@ -264,46 +264,46 @@ ObslugaBledu: ErrLog(Err.Description, "Form1.ToolStripButton10_Click")
             If j > wsk1 Then
                 Exit For
             End If
-            Obszar = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(0).Value
-            Blad = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(1).Value
-            Sterowanie = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(3).Value
-            NrWiersza = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(6).Value
-            Severity = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(9).Value
-            Occurence = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(12).Value
+            Numer = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(0).Value
+            Operacja = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(1).Value
+            ProduktOp = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(3).Value
+            SpcValue = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(6).Value
+            OcValue = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(9).Value
+            LzValue = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(12).Value
             ID = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(13).Value
-            Wykrywalnosc = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(14).Value
-            Detect = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(15).Value
-            RPN = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(16).Value
-            Data1 = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(17).Value
-            Data2 = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(18).Value
-            Status = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(19).Value
-            WydzialID = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(20).Value
-            Dim OtartaZamknieta As String = ""
-            If WydzialID <> Nothing Then
+            Zalecenie = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(14).Value
+            Odpowiedzialny = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(15).Value
+            PodjeteDzialania = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(16).Value
+            Severity = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(17).Value
+            Occurrence = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(18).Value
+            Detection = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(19).Value
+            RpnPoDzialaniach = DataGridAnalizyFMEA.DatagridView1.Rows(TablicaNumerow(j, 1)).Cells(20).Value
+            Dim Status As String = ""
+            If RpnPoDzialaniach <> Nothing Then
                 If Ustawienia.CheckBox12.Checked = False Then
-                    OtartaZamknieta = "Zamknięta"
+                    Status = "Zamknięta"
                 Else
-                    OtartaZamknieta = "Closed"
+                    Status = "Closed"
                 End If
             Else
                 If Ustawienia.CheckBox12.Checked = False Then
-                    OtartaZamknieta = "Otwarta"
+                    Status = "Otwarta"
                 Else
-                    OtartaZamknieta = "Open"
+                    Status = "Open"
                 End If
             End If
-            LiczbaDataGridView1Row = frm.DataGridView1.Rows.Add(Obszar, Blad, Sterowanie, NrWiersza, Severity, Occurence, ID, Wykrywalnosc, Detect, RPN, Data1, Data2, Status, WydzialID)
-            If WydzialID <> Nothing Then
-                frm.DataGridView1.Rows(LiczbaDataGridView1Row).Cells(14).Value = OtartaZamknieta
+            LiczbaDataGridView1Row = frm.DataGridView1.Rows.Add(Numer, Operacja, ProduktOp, SpcValue, OcValue, LzValue, ID, Zalecenie, Odpowiedzialny, PodjeteDzialania, Severity, Occurrence, Detection, RpnPoDzialaniach)
+            If RpnPoDzialaniach <> Nothing Then
+                frm.DataGridView1.Rows(LiczbaDataGridView1Row).Cells(14).Value = Status
                 frm.DataGridView1.Rows(LiczbaDataGridView1Row).Cells(14).Style.BackColor = Color.Green
             Else
-                If Wykrywalnosc <> Nothing Then
-                    frm.DataGridView1.Rows(LiczbaDataGridView1Row).Cells(14).Value = OtartaZamknieta
+                If Zalecenie <> Nothing Then
+                    frm.DataGridView1.Rows(LiczbaDataGridView1Row).Cells(14).Value = Status
                     frm.DataGridView1.Rows(LiczbaDataGridView1Row).Cells(14).Style.BackColor = Color.Yellow
                 End If
             End If
-            If frm.DataGridView1.Rows(LiczbaDataGridView1Row).Height > IloscWierszyDataGrid1 Then
-                IloscWierszyDataGrid1 = frm.DataGridView1.Rows(LiczbaDataGridView1Row).Height
+            If frm.DataGridView1.Rows(LiczbaDataGridView1Row).Height > wysokosc Then
+                wysokosc = frm.DataGridView1.Rows(LiczbaDataGridView1Row).Height
             End If
             frm.DataGridView1.Rows(LiczbaDataGridView1Row).Tag = TablicaNumerow(j, 1)
             ' The threshold is still tested against the column 13 value, not the severity key.
@@ -322,7 +322,7 @@ ObslugaBledu: ErrLog(Err.Description, "Form1.ToolStripButton10_Click")
             Czcionka = 10
         End If
         For R = 0 To frm.DataGridView1.Rows.Count - 1
-            frm.DataGridView1.Rows(R).Height = IloscWierszyDataGrid1
+            frm.DataGridView1.Rows(R).Height = wysokosc
             ' Form11 column 3 holds the Form4 column 6 value, which is the key this list was
             ' sorted by.
             frm.Chart1.Series(0).Points.AddXY(frm.DataGridView1.Item(1, R).Value, frm.DataGridView1.Item(3, R).Value)
