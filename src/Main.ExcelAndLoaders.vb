@@ -318,9 +318,9 @@ Partial Public Class Main
                 ' The first field of every row after the first loses its first two characters.
                 ' With three columns, "A~B~C~" & vbCrLf & "D~E~F~" gives rows A,B,C and D,E,F. A
                 ' shorter first field raises an error and jumps to L0.
-                ThisGrid.Rows(RowNum_column).Cells(ColNum).Value = CType(output, String).Substring(2)
+                ThisGrid.Rows(RowNum_column).Cells(ColNum).Value = output.Substring(2)
             Else
-                ThisGrid.Rows(RowNum_column).Cells(ColNum).Value = CType(output, String)
+                ThisGrid.Rows(RowNum_column).Cells(ColNum).Value = output
             End If
             ColNum = ColNum + 1
             ' A row is complete after as many fields as the grid has columns. A record with a
@@ -424,9 +424,9 @@ L0:
 
             If ColNum = 0 And RowNum_column <> 0 Then 'wstawiam element
                 ' As in Load_FC_new, the first field of later rows drops its first two characters.
-                ThisGrid.Rows(RowNum_column).Cells(ColNum).Value = CType(output, String).Substring(2)
+                ThisGrid.Rows(RowNum_column).Cells(ColNum).Value = output.Substring(2)
             Else
-                ThisGrid.Rows(RowNum_column).Cells(ColNum).Value = CType(output, String)
+                ThisGrid.Rows(RowNum_column).Cells(ColNum).Value = output
             End If
             ColNum = ColNum + 1
             If ColNum = ThisGrid.Columns.Count Then
@@ -542,9 +542,9 @@ L0:
 
             If ColNum = 0 And RowNum_column <> 0 Then 'wstawiam element
                 ' As in Load_FC_new, the first field of later rows drops its first two characters.
-                ThisGrid.Rows(RowNum_column).Cells(ColNum).Value = CType(output, String).Substring(2)
+                ThisGrid.Rows(RowNum_column).Cells(ColNum).Value = output.Substring(2)
             Else
-                ThisGrid.Rows(RowNum_column).Cells(ColNum).Value = CType(output, String)
+                ThisGrid.Rows(RowNum_column).Cells(ColNum).Value = output
             End If
             ColNum = ColNum + 1
             If ColNum = ThisGrid.Columns.Count Then

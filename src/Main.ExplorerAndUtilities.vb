@@ -199,9 +199,7 @@ L0:
     End Function
 
     Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
-        Dim adress As String
-        adress = "http://www.product-site.example/engindex.html"
-        System.Diagnostics.Process.Start(adress)
+        System.Diagnostics.Process.Start("http://www.product-site.example/engindex.html")
     End Sub
 
     Private Sub ListBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.DoubleClick
@@ -312,23 +310,23 @@ L0:
         Dim ANode As TreeNode
         Dim BNode As TreeNode
         Dim SubNode As TreeNode
-        Dim text1 As String
-        Dim text2 As String
+        Dim Zawartosc As String
+        Dim Wlasciciel As String
         ' Walks three tree levels, root, group and project, and looks for CheckOpen.txt only in
         ' level-2 project folders.
         For Each ANode In TreeView2.Nodes
             For Each BNode In ANode.Nodes
                 For Each SubNode In BNode.Nodes
                     If File.Exists(SubNode.Tag & "\CheckOpen.txt") = True Then
-                        text1 = File.ReadAllText(SubNode.Tag & "\CheckOpen.txt")
-                        N = InStr(text1, "**")
+                        Zawartosc = File.ReadAllText(SubNode.Tag & "\CheckOpen.txt")
+                        N = InStr(Zawartosc, "**")
                         ' The user is taken from the text after the first "**". For "PC01**X", N
                         ' is 5 and Mid starts at 7, giving "X". Without "**", N is 0 and the text
                         ' from its second character is compared.
-                        text2 = Mid(text1, N + 2, Len(text1) - N)
+                        Wlasciciel = Mid(Zawartosc, N + 2, Len(Zawartosc) - N)
                         ' A lock file is deleted only when its owner matches F7.Label17. Other
                         ' users' locks stay in place.
-                        If F7.Label17.Text = text2 Then
+                        If F7.Label17.Text = Wlasciciel Then
                             File.Delete(SubNode.Tag & "\CheckOpen.txt")
                         End If
                     End If

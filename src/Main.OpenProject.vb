@@ -147,7 +147,7 @@ ErrorHandler:
     Private Sub TreeView2_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView2.AfterSelect
 
         On Error GoTo ErrorHandler
-        Dim Plik_PP As Integer
+        Dim matchIndex As Integer
         Dim i As Integer
         Dim doczyt() As String
         Dim slowo As String
@@ -192,10 +192,10 @@ ErrorHandler:
                 i = i + 1
 
                 ' Lines are "name|number". A line without "|" is a name with no number.
-                Plik_PP = InStr(slowo, "|")
-                If Plik_PP <> 0 Then
-                    nazwisko = Mid(slowo, 1, Plik_PP - 1)
-                    NrRej = Mid(slowo, Plik_PP + 1, Len(slowo) - Plik_PP)
+                matchIndex = InStr(slowo, "|")
+                If matchIndex <> 0 Then
+                    nazwisko = Mid(slowo, 1, matchIndex - 1)
+                    NrRej = Mid(slowo, matchIndex + 1, Len(slowo) - matchIndex)
                 Else
                     nazwisko = slowo
                     NrRej = ""

@@ -54,7 +54,7 @@ err_:
         Dim Form11_ As New Form11
         Dim Form13_ As New Form13
 
-        Dim DysoLocalnyNode As TreeNode = TreeView2.Nodes.Add("Dysk Lokalny")
+        Dim DyskLokalnyNode As TreeNode = TreeView2.Nodes.Add("Dysk Lokalny")
 
         ' Double buffering here limits flicker while the docked child forms are built.
         Me.SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.DoubleBuffer, True)
@@ -220,7 +220,7 @@ err_:
         TreeView1.SelectedNode = TreeView1.Nodes(0)
         ' CheckBox3 selects local storage under the Docs folder.
         If Form7_.CheckBox3.Checked Then
-            AddAllFolders(DysoLocalnyNode, Application.StartupPath & "\Docs")
+            AddAllFolders(DyskLokalnyNode, Application.StartupPath & "\Docs")
 
         Else
             ' If the stored server folder no longer exists, the path is cleared and local storage
@@ -295,9 +295,7 @@ err_:
         Dim f3 As New Form3
         Dim f6 As New Form6
         Dim f7 As New Form7
-        Dim prg3 As Form8
-        prg3 = Form8
-        prg3.Hide()
+        Form8.Hide()
 
         f2 = Application.OpenForms("Form2")
         f3 = Application.OpenForms("Form3")
@@ -316,12 +314,9 @@ err_:
             Exit Sub
         End If
 
-        Dim ds1 As Boolean
-        ds1 = f7.CheckBox4.Checked
-
         ' The approval lock is checked only under the server root in TextBox1, and only when
         ' CheckBox4 is checked.
-        If ds1 And IO.File.Exists(f7.TextBox1.Text & "\Docs\" & f6.TextBox1.Text & "\" & f6.TextBox2.Text & "\approved") Then
+        If f7.CheckBox4.Checked And IO.File.Exists(f7.TextBox1.Text & "\Docs\" & f6.TextBox1.Text & "\" & f6.TextBox2.Text & "\approved") Then
             Komunikat.BackColor = Color.IndianRed
             Timer1.Enabled = True
             If Not f7.CheckBox12.Checked Then
@@ -385,12 +380,8 @@ err_:
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         Dim f7 As Form7
-        Dim prg8 As Form8
-        prg8 = Form8
-        Dim prg9 As Form9
-        prg9 = Form9
-        prg8.Hide()
-        prg9.Hide()
+        Form8.Hide()
+        Form9.Hide()
         LicznikTimer = 999
         f7 = Application.OpenForms("Form7")
         f7.WindowState = FormWindowState.Minimized
@@ -408,12 +399,8 @@ err_:
 
         Dim f6 As New Form6
         Dim f7 As New Form7
-        Dim prg8 As Form8
-        prg8 = Form8
-        Dim prg9 As Form9
-        prg9 = Form9
-        prg8.Hide()
-        prg9.Hide()
+        Form8.Hide()
+        Form9.Hide()
 
         LicznikTimer = 999
         f6 = Application.OpenForms("Form6")

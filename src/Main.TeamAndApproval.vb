@@ -179,11 +179,10 @@ err:    ErrLog(Err.Description, "Form1.ZaladujZespol")
         Dim F4 As Form4 = Application.OpenForms("Form4")
         Dim F7 As Form7 = Application.OpenForms("Form7")
         CompareTo = 0
-        Dim Wiersze2 As Integer = 0
         Dim WWcount As Integer
         Dim DataGridRowsCount As Integer
         DataGridRowsCount = F4.DatagridView1.Rows.Count - 1
-        For WWcount = Wiersze2 To DataGridRowsCount
+        For WWcount = 0 To DataGridRowsCount
             ' Rows with an empty column 13 are skipped.
             If F4.DatagridView1.Rows(WWcount).Cells(13).Value <> Nothing Then
                 If OpNoName = F4.DatagridView1.Rows(WWcount).Cells(0).Value & " " & F4.DatagridView1.Rows(WWcount).Cells(1).Value Then
@@ -207,10 +206,8 @@ err:    ErrLog(Err.Description, "Form1.ZaladujZespol")
     End Sub
 
     Private Sub InstrukcjaProgramuDalmetroToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstrukcjaProgramuQdocToolStripMenuItem.Click
-        Dim Plik1 As String
-        Plik1 = "http://www.manual-host.example/manual_eng.pdf"
         ' Process.Start with a URL hands it to the default browser.
-        System.Diagnostics.Process.Start(Plik1)
+        System.Diagnostics.Process.Start("http://www.manual-host.example/manual_eng.pdf")
     End Sub
 
     Private Sub TreeView2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TreeView2.MouseMove

@@ -283,7 +283,7 @@ errormsg:
                 wybor = CStr(MessageBox.Show("Changing location path when the project is being editing may cause unexpected troubles. It is recommended to perform such action for a new, unsaved project." & Chr(13) & "Would you like to continue?", "Changing location path of the Projects", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning))
             End If
 
-            If wybor = 2 Then
+            If wybor = DialogResult.Cancel Then
                 Exit Sub
             End If
         End If
@@ -337,7 +337,7 @@ errormsg:
             Dim words As String()
             Dim writetext As IO.StreamWriter
             Dim lp As Integer
-            Dim caritesti As Boolean = False
+            Dim JestNaLiscie As Boolean = False
 
             Do While Not readText.EndOfStream
                 Dim line As String = readText.ReadLine()
@@ -346,11 +346,11 @@ errormsg:
                 lp = form7.DataGridView2.Rows.Add(words(0), words(1), words(2), Decode(words(3)), words(4), words(5), words(6), words(7))
                 If words(0) = form7.Label17.Text Then
                     form7.DataGridView2.Rows(lp).Cells(3).Value = form7.TextBox11.Text
-                    caritesti = True
+                    JestNaLiscie = True
                 End If
             Loop
             readText.Close()
-            If caritesti = False Then
+            If JestNaLiscie = False Then
                 form7.DataGridView2.Rows.Add(UCase(SystemInformation.UserName), "", "", form7.TextBox11.Text, "False", "False", "False", "False")
             End If
 
@@ -424,7 +424,7 @@ errormsg:
             Else
                 wybor = CStr(MessageBox.Show("Changing location path when the project is being editing may cause unexpected troubles. It is recommended to perform such action for a new, unsaved project." & Chr(13) & "Would you like to continue?", "Changing location path of the Projects", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning))
             End If
-            If wybor = 2 Then
+            If wybor = DialogResult.Cancel Then
                 Exit Sub
             End If
         End If
