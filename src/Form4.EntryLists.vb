@@ -32,31 +32,30 @@ Partial Public Class Form4
         ' showing the list.
         On Error GoTo Error1
 
-        Dim row As Short
+        Dim Kolumna As Short
         ' Form7 holds the entry lists and the language checkbox, so it must already be open.
         Dim Form7 As Form7 = Application.OpenForms("Form7")
 
         If IsNothing(DatagridView1.CurrentCell) Then Exit Sub
 
-        ' This variable holds the current column index, not a row index.
-        row = DatagridView1.CurrentCell.ColumnIndex 'zapis kolumny z DatagridView1
+        Kolumna = DatagridView1.CurrentCell.ColumnIndex 'zapis kolumny z DatagridView1
 
         ' Each of these columns maps to one key in the Form7 grid: 4 Feffect, 5 FeffectC, 8
         ' Fcause, 10 Fprevention, 11 Fcontrol.
-        If row = 4 Or row = 5 Or row = 8 Or row = 10 Or row = 11 Then
+        If Kolumna = 4 Or Kolumna = 5 Or Kolumna = 8 Or Kolumna = 10 Or Kolumna = 11 Then
             ' When CheckBox12 is checked the English labels are used, otherwise the Polish ones.
             If Form7.CheckBox12.Checked = False Then
-                If row = 4 Then Main.ToolStripLabel5.Text = "Definiowana lista (Skutek)"
-                If row = 5 Then Main.ToolStripLabel5.Text = "Definiowana lista (Skutek Klient)"
-                If row = 8 Then Main.ToolStripLabel5.Text = "Definiowana lista (Przyczyna)"
-                If row = 10 Then Main.ToolStripLabel5.Text = "Definiowana lista (Zapobieganie)"
-                If row = 11 Then Main.ToolStripLabel5.Text = "Definiowana lista (Wykrywanie)"
+                If Kolumna = 4 Then Main.ToolStripLabel5.Text = "Definiowana lista (Skutek)"
+                If Kolumna = 5 Then Main.ToolStripLabel5.Text = "Definiowana lista (Skutek Klient)"
+                If Kolumna = 8 Then Main.ToolStripLabel5.Text = "Definiowana lista (Przyczyna)"
+                If Kolumna = 10 Then Main.ToolStripLabel5.Text = "Definiowana lista (Zapobieganie)"
+                If Kolumna = 11 Then Main.ToolStripLabel5.Text = "Definiowana lista (Wykrywanie)"
             Else
-                If row = 4 Then Main.ToolStripLabel5.Text = "Defined list (Effects)"
-                If row = 5 Then Main.ToolStripLabel5.Text = "Defined list (Customer Effects)"
-                If row = 8 Then Main.ToolStripLabel5.Text = "Defined list (Causes)"
-                If row = 10 Then Main.ToolStripLabel5.Text = "Defined list (Prevention)"
-                If row = 11 Then Main.ToolStripLabel5.Text = "Defined list (Control)"
+                If Kolumna = 4 Then Main.ToolStripLabel5.Text = "Defined list (Effects)"
+                If Kolumna = 5 Then Main.ToolStripLabel5.Text = "Defined list (Customer Effects)"
+                If Kolumna = 8 Then Main.ToolStripLabel5.Text = "Defined list (Causes)"
+                If Kolumna = 10 Then Main.ToolStripLabel5.Text = "Defined list (Prevention)"
+                If Kolumna = 11 Then Main.ToolStripLabel5.Text = "Defined list (Control)"
             End If
 
             ' The list is cleared first so entries from a previously chosen column do not stay
@@ -70,11 +69,11 @@ Partial Public Class Form4
 
             ' In the Form7 grid, column 0 holds the list key and column 1 the entry text.
             For r = 0 To Form7.DataGridView1.Rows.Count - 1
-                If Form7.DataGridView1.Rows(r).Cells(0).Value = "Feffect" And row = 4 Then Main.ListBox1.Items.Add(Form7.DataGridView1.Rows(r).Cells(1).Value) 'Pobór danych z tabeli FMEA
-                If Form7.DataGridView1.Rows(r).Cells(0).Value = "FeffectC" And row = 5 Then Main.ListBox1.Items.Add(Form7.DataGridView1.Rows(r).Cells(1).Value) 'Pobór danych z tabeli FMEA
-                If Form7.DataGridView1.Rows(r).Cells(0).Value = "Fcause" And row = 8 Then Main.ListBox1.Items.Add(Form7.DataGridView1.Rows(r).Cells(1).Value) 'Pobór danych z tabeli FMEA
-                If Form7.DataGridView1.Rows(r).Cells(0).Value = "Fprevention" And row = 10 Then Main.ListBox1.Items.Add(Form7.DataGridView1.Rows(r).Cells(1).Value) 'Pobór danych z tabeli FMEA
-                If Form7.DataGridView1.Rows(r).Cells(0).Value = "Fcontrol" And row = 11 Then Main.ListBox1.Items.Add(Form7.DataGridView1.Rows(r).Cells(1).Value) 'Pobór danych z tabeli FMEA
+                If Form7.DataGridView1.Rows(r).Cells(0).Value = "Feffect" And Kolumna = 4 Then Main.ListBox1.Items.Add(Form7.DataGridView1.Rows(r).Cells(1).Value) 'Pobór danych z tabeli FMEA
+                If Form7.DataGridView1.Rows(r).Cells(0).Value = "FeffectC" And Kolumna = 5 Then Main.ListBox1.Items.Add(Form7.DataGridView1.Rows(r).Cells(1).Value) 'Pobór danych z tabeli FMEA
+                If Form7.DataGridView1.Rows(r).Cells(0).Value = "Fcause" And Kolumna = 8 Then Main.ListBox1.Items.Add(Form7.DataGridView1.Rows(r).Cells(1).Value) 'Pobór danych z tabeli FMEA
+                If Form7.DataGridView1.Rows(r).Cells(0).Value = "Fprevention" And Kolumna = 10 Then Main.ListBox1.Items.Add(Form7.DataGridView1.Rows(r).Cells(1).Value) 'Pobór danych z tabeli FMEA
+                If Form7.DataGridView1.Rows(r).Cells(0).Value = "Fcontrol" And Kolumna = 11 Then Main.ListBox1.Items.Add(Form7.DataGridView1.Rows(r).Cells(1).Value) 'Pobór danych z tabeli FMEA
             Next r
         End If
 

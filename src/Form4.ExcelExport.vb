@@ -11,11 +11,10 @@ Partial Public Class Form4
         ' progress bar is reset.
         On Error GoTo L0
 
-        Dim wiersz, wierszHis, i, ii, colum, FirstLine As Integer
+        Dim wiersz, wierszHis, i, colum As Integer
         Dim ZakresTabeli, ZakresTabeliHis As Microsoft.Office.Interop.Excel.Range
         ' Forms are found by name. A form that is not open gives Nothing, and the first member
         ' access jumps to L0.
-        Dim frm3 As Form3 = System.Windows.Forms.Application.OpenForms.Item("Form3")
         Dim frm6 As Form6 = System.Windows.Forms.Application.OpenForms.Item("Form6")
         Dim frm7 As Form7 = System.Windows.Forms.Application.OpenForms.Item("Form7")
         Dim frm10 As Form10 = System.Windows.Forms.Application.OpenForms.Item("Form10")
@@ -56,7 +55,7 @@ Partial Public Class Form4
         Dim FileTyp As Microsoft.Office.Interop.Excel.XlFixedFormatType
 
         'zmienne do arkusza HisCng
-        Dim w, h, t, x, c As Integer
+        Dim t, x, c As Integer
 
 
         excelWorkbooks = ExcelApp.Workbooks

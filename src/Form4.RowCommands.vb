@@ -75,7 +75,6 @@ err_:
 
         Dim a As Integer
         Dim b As Integer
-        Dim d As Integer
         Dim e As String
         Dim Form7 As Form7
         Form7 = Application.OpenForms("Form7")
@@ -94,8 +93,6 @@ err_:
             If DatagridView1.Rows(c).Cells(0).Value = e Then
                 b = b + 1
             End If
-
-            If b = 1 Then d = c
         Next
 
         ' Every operation must keep at least one row in this worksheet, so the last one is refused
@@ -142,7 +139,6 @@ err_:
 
         Dim a As Integer
         Dim b As Integer
-        Dim d As Integer
         Dim e As String
 
         If DatagridView1.Rows.Count = 0 Then Exit Sub 'Jezeli datagrid jest pusty to ..
@@ -157,8 +153,6 @@ err_:
             If DatagridView1.Rows(c).Cells(0).Value = e Then
                 b = b + 1
             End If
-
-            If b = 1 Then d = c
         Next
 
         ' Cutting the last row of an operation is refused in the same way as deleting it, but
@@ -426,8 +420,7 @@ err_:
             Wynik = MessageBox.Show("Would you like to clear selected row?", "Row clearing", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
         End If
 
-        ' 2 is DialogResult.Cancel.
-        If Wynik = 2 Then Exit Sub
+        If Wynik = DialogResult.Cancel Then Exit Sub
 
         CzyscWierszFMEA()
     End Sub
@@ -449,7 +442,7 @@ err_:
             Wynik = MessageBox.Show("Would you like to delete selected row?", "Row deleting", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
         End If
 
-        If Wynik = 2 Then Exit Sub
+        If Wynik = DialogResult.Cancel Then Exit Sub
 
         UsunWierszFMEA()
         ' Deleting, cutting and pasting change row positions, so the row numbers and block
@@ -473,7 +466,7 @@ err_:
             Wynik = MessageBox.Show("Would you like to cut selected row?", "Row cutting", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
         End If
 
-        If Wynik = 2 Then Exit Sub
+        If Wynik = DialogResult.Cancel Then Exit Sub
 
         WytnijWierszFMEA()
         NumRowAktualizacja()
@@ -545,7 +538,7 @@ err_:
             Wynik = MessageBox.Show("Would you like to export document to Excel ?", "Document Export", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
         End If
 
-        If Wynik = 2 Then Exit Sub
+        If Wynik = DialogResult.Cancel Then Exit Sub
 
         ExportXlsPdf("")
         TextBox1.Focus()

@@ -46,11 +46,9 @@ Partial Public Class Form4
             Exit Sub
         End If
 
-        Dim x As Integer
         With DatagridView1
-            x = e.ColumnIndex
             Dim Wartosc As Object
-            Select Case x
+            Select Case e.ColumnIndex
                 ' The column index is compared with string cases through Visual Basic conversion.
                 ' Columns 6, 9 and 12 hold severity, occurrence and detection.
                 Case "6"
@@ -222,10 +220,7 @@ Partial Public Class Form4
         ' Any failure, such as no current cell or an empty clipboard, goes to ErrLog instead of
         ' raising.
         On Error GoTo ErrCtrlC
-        Dim zmiana As Object
-        Dim Tekst(100) As Object
         Dim Kolumna As Integer
-        Dim i As Integer
         Kolumna = DatagridView1.CurrentCell.ColumnIndex
 
         ' Paste is blocked in the first three columns, the rating columns 6, 7, 9, 12, 17, 18, 19
@@ -244,8 +239,7 @@ Partial Public Class Form4
             DeleteCell(1, 2) = DatagridView1.CurrentCell.ColumnIndex
             PrzywrocDaneKomorki.Enabled = True
 
-            zmiana = Clipboard.GetText
-            DatagridView1.CurrentCell.Value = zmiana
+            DatagridView1.CurrentCell.Value = Clipboard.GetText
         End If
 
         If e.KeyCode = Keys.C And e.Modifiers = Keys.Control Then
@@ -283,25 +277,23 @@ ErrCtrlC:
         ' Disabled so the same saved value cannot be restored twice.
         PrzywrocDaneKomorki.Enabled = False
 
-        Dim Selected As Integer = DatagridView1.CurrentRow.Index
-        DatagridView1.FirstDisplayedScrollingRowIndex = Selected
+        DatagridView1.FirstDisplayedScrollingRowIndex = DatagridView1.CurrentRow.Index
     End Sub
 
     Private Sub DataGridView1_CellValueChanged(ByVal sender As Object, _
 ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DatagridView1.CellValueChanged
         On Error GoTo ErrCellValueChange
 
-        Dim i, KolumnaIndex, x As Integer
+        Dim i, x As Integer
         Dim PN As String
         Dim SD As String
         Dim WK As String
         Dim Form7 As Form7 = Application.OpenForms.Item("Form7")
         With DatagridView1
-            KolumnaIndex = e.ColumnIndex
             i = e.RowIndex
             If i = -1 Then Exit Sub
 
-            Select Case KolumnaIndex
+            Select Case e.ColumnIndex
                 Case 6, 9, 12
                     PN = DatagridView1.Item(6, i).Value
                     SD = DatagridView1.Item(9, i).Value
@@ -387,11 +379,7 @@ ErrCellValueChange:
         Dim x = DatagridView1.CurrentRow.Index + 1
         ' The new row is placed directly below the current one and gets copies of its first three
         ' columns.
-        Dim PN As String = DatagridView1.Item(0, x - 1).Value
-        Dim SD As String = DatagridView1.Item(1, x - 1).Value
-        Dim WK As String = DatagridView1.Item(2, x - 1).Value
-
-        Me.DatagridView1.Rows.Insert(x, PN, SD, WK)
+        Me.DatagridView1.Rows.Insert(x, DatagridView1.Item(0, x - 1).Value, DatagridView1.Item(1, x - 1).Value, DatagridView1.Item(2, x - 1).Value)
 
         x = DatagridView1.CurrentRow.Index + 1
         ToolStripButton12.Enabled = False
