@@ -81,20 +81,20 @@ ErrorHandler:
     End Sub
     ''' <summary>
     ''' This runs on Click and acts only if RadioButton2 ends up checked. CheckBox12 checked gives
-    ''' English text and unchecked gives Polish. Form3 must be open, or formabaz is Nothing and
+    ''' English text and unchecked gives Polish. Form3 must be open, or f3 is Nothing and
     ''' setting Label16 throws with no handler here.
     ''' </summary>
     Private Sub RadioButton2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton2.Click
-        Dim formabaz As Form3 = Application.OpenForms.Item("Form3")
+        Dim f3 As Form3 = Application.OpenForms.Item("Form3")
         If RadioButton2.Checked Then
 
             If Not CheckBox12.Checked Then
                 Form14.ToolStripLabel3.Text = "Cel FPY"
-                formabaz.Label16.Text = "Cel FPY [%]"
+                f3.Label16.Text = "Cel FPY [%]"
             Else
 
                 Form14.ToolStripLabel3.Text = "FPY target"
-                formabaz.Label16.Text = "FPY target [%]"
+                f3.Label16.Text = "FPY target [%]"
             End If
         End If
     End Sub
@@ -103,16 +103,16 @@ ErrorHandler:
     ''' The PPM labels have no "[%]" suffix, unlike the FPY ones.
     ''' </summary>
     Private Sub RadioButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton1.Click
-        Dim formabaz As Form3 = Application.OpenForms.Item("Form3")
+        Dim f3 As Form3 = Application.OpenForms.Item("Form3")
         If RadioButton1.Checked Then
 
             If Not CheckBox12.Checked Then
                 Form14.ToolStripLabel3.Text = "Cel PPM"
-                formabaz.Label16.Text = "Cel PPM"
+                f3.Label16.Text = "Cel PPM"
             Else
 
                 Form14.ToolStripLabel3.Text = "PPM target"
-                formabaz.Label16.Text = "PPM target"
+                f3.Label16.Text = "PPM target"
             End If
         End If
     End Sub

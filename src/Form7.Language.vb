@@ -21,7 +21,6 @@ Partial Public Class Form7
         Dim f6 As Form6 = CType(Application.OpenForms("Form6"), Form6)
         Dim f10 As Form10 = CType(Application.OpenForms("Form10"), Form10)
         Dim f11 As Form11 = CType(Application.OpenForms("Form11"), Form11)
-        Dim f13 As Form13 = CType(Application.OpenForms("Form13"), Form13)
 
         ' Unchecked selects Polish. This branch and the Else branch must set the same controls. A
         ' control set in only one branch keeps that language's text after switching back, so
@@ -824,7 +823,6 @@ Partial Public Class Form7
         f6 = Nothing
         f10 = Nothing
         f11 = Nothing
-        f13 = Nothing
     End Sub
 
 End Class

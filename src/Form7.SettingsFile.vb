@@ -57,7 +57,7 @@ Partial Class Form7
             Next
 
             ' The flag stays False when no row grants the right, including when the grid is empty.
-            If TabControl1.SelectedIndex = 2 And wyswietlGlowneUzytk = "False" Then
+            If TabControl1.SelectedIndex = 2 And wyswietlGlowneUzytk = False Then
                 Main.Komunikat.BackColor = Color.IndianRed
                 Main.Timer1.Enabled = True
                 If CheckBox12.Checked = False Then

@@ -6,7 +6,7 @@ Partial Public Class Form7
 
 
             Dim LoginOK As Boolean
-            Dim HasloOK As Boolean
+            Dim UzytkownikOK As Boolean
             Dim Zn As Integer
 
             For i = 0 To DataGridView2.Rows.Count - 1 Step 1
@@ -17,14 +17,14 @@ Partial Public Class Form7
                 End If
                 ' Zn ends up as the last row whose login equals Label17.
                 If Label17.Text = DataGridView2.Rows(i).Cells(0).Value Then
-                    HasloOK = True
+                    UzytkownikOK = True
                     Zn = i
                 End If
             Next i
 
             ' Both conditions must hold. If the current user from Label17 has no row, nothing is
             ' granted.
-            If LoginOK = True And HasloOK = True Then
+            If LoginOK = True And UzytkownikOK = True Then
                 ' This sets the admin flag on the current user's row, not on the row whose
                 ' credentials were entered.
                 DataGridView2.Rows(Zn).Cells(7).Value = "True"
@@ -48,42 +48,42 @@ Partial Public Class Form7
 
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         ' Form4 and Form5 must both be open, because both grids are changed together.
-        Dim EW_Wydajnosc As Form4 = CType(Application.OpenForms("Form4"), Form4)
-        Dim Det_Wydajnosc As Form5 = CType(Application.OpenForms("Form5"), Form5)
+        Dim f4 As Form4 = CType(Application.OpenForms("Form4"), Form4)
+        Dim f5 As Form5 = CType(Application.OpenForms("Form5"), Form5)
 
         If CheckBox1.Checked = True Then
-            EW_Wydajnosc.DatagridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
-            Det_Wydajnosc.DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
+            f4.DatagridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
+            f5.DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
         Else
-            EW_Wydajnosc.DatagridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
-            Det_Wydajnosc.DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
+            f4.DatagridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
+            f5.DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
         End If
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim Ew_Wydajnosc As Form4 = CType(Application.OpenForms("Form4"), Form4)
+        Dim f4 As Form4 = CType(Application.OpenForms("Form4"), Form4)
 
         ' Only columns 13 and 20 are recoloured. Empty cells keep whatever style they had.
-        For i = 0 To Ew_Wydajnosc.DatagridView1.Rows.Count - 1 Step 1
-            If Ew_Wydajnosc.DatagridView1.Item(13, i).Value <> Nothing Then
+        For i = 0 To f4.DatagridView1.Rows.Count - 1 Step 1
+            If f4.DatagridView1.Item(13, i).Value <> Nothing Then
                 ' Val reads the leading number and gives 0 for non-numeric text. With a threshold
                 ' of "5", a value of 7 turns red and 3 turns white.
-                If Ew_Wydajnosc.DatagridView1.Item(13, i).Value >= Val(TextBox3.Text) Then
-                    Ew_Wydajnosc.DatagridView1.Item(13, i).Style.BackColor = Color.Red
-                    Ew_Wydajnosc.DatagridView1.Item(13, i).Style.ForeColor = Color.White
+                If f4.DatagridView1.Item(13, i).Value >= Val(TextBox3.Text) Then
+                    f4.DatagridView1.Item(13, i).Style.BackColor = Color.Red
+                    f4.DatagridView1.Item(13, i).Style.ForeColor = Color.White
                 Else
-                    Ew_Wydajnosc.DatagridView1.Item(13, i).Style.BackColor = Color.White
-                    Ew_Wydajnosc.DatagridView1.Item(13, i).Style.ForeColor = Color.Black
+                    f4.DatagridView1.Item(13, i).Style.BackColor = Color.White
+                    f4.DatagridView1.Item(13, i).Style.ForeColor = Color.Black
                 End If
             End If
 
-            If Ew_Wydajnosc.DatagridView1.Item(20, i).Value <> Nothing Then
-                If Ew_Wydajnosc.DatagridView1.Item(20, i).Value >= Val(TextBox3.Text) Then
-                    Ew_Wydajnosc.DatagridView1.Item(20, i).Style.BackColor = Color.Red
-                    Ew_Wydajnosc.DatagridView1.Item(20, i).Style.ForeColor = Color.White
+            If f4.DatagridView1.Item(20, i).Value <> Nothing Then
+                If f4.DatagridView1.Item(20, i).Value >= Val(TextBox3.Text) Then
+                    f4.DatagridView1.Item(20, i).Style.BackColor = Color.Red
+                    f4.DatagridView1.Item(20, i).Style.ForeColor = Color.White
                 Else
-                    Ew_Wydajnosc.DatagridView1.Item(20, i).Style.BackColor = Color.White
-                    Ew_Wydajnosc.DatagridView1.Item(20, i).Style.ForeColor = Color.Black
+                    f4.DatagridView1.Item(20, i).Style.BackColor = Color.White
+                    f4.DatagridView1.Item(20, i).Style.ForeColor = Color.Black
                 End If
             End If
 
@@ -209,15 +209,15 @@ ErrLog:
 
         On Error GoTo ErrLog
 
-        Dim aa As String
-        Dim bb As String
+        Dim Uzywany As String
+        Dim Nieuzywany As String
 
         If CheckBox12.Checked = False Then
-            aa = "..Używany przez: "
-            bb = "..Nieużywany"
+            Uzywany = "..Używany przez: "
+            Nieuzywany = "..Nieużywany"
         Else
-            aa = "..Using by: "
-            bb = "..Not using"
+            Uzywany = "..Using by: "
+            Nieuzywany = "..Not using"
         End If
         ListBox1.Items.Clear()
 
@@ -242,11 +242,11 @@ ErrLog:
                         ' character is shown. For example, "x**PC01" gives z = 2, and Mid(Tekst,
                         ' 4, 5) returns "PC01".
                         Dim z As Integer = InStr(Tekst, "**", vbBinaryCompare)
-                        Dim Tekst2 As String = Mid(Tekst, z + 2, Len(Tekst) - z)
+                        Dim Uzytkownik As String = Mid(Tekst, z + 2, Len(Tekst) - z)
 
-                        ListBox1.Items.Add(node3.Name + aa + Tekst2)
+                        ListBox1.Items.Add(node3.Name + Uzywany + Uzytkownik)
                     Else
-                        ListBox1.Items.Add(node3.Name + bb)
+                        ListBox1.Items.Add(node3.Name + Nieuzywany)
                     End If
                 Next
             Next
@@ -288,8 +288,7 @@ ErrLog:
             Odp = MessageBox.Show("Would you like to save this Approval Team?", "Approval Team saving", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
         End If
 
-        ' Odp holds the DialogResult converted to a string, and 2 is Cancel.
-        If Odp = 2 Then
+        If Odp = DialogResult.Cancel Then
             Exit Sub
         End If
         ' A project must be selected first, which means both labels must be filled.
@@ -394,7 +393,7 @@ ErrLog:
         Else
             Odp = MessageBox.Show("Would you like to reset Approval Team?", "Approval Team reseting", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
         End If
-        If Odp = 2 Then
+        If Odp = DialogResult.Cancel Then
             Exit Sub
         End If
 

@@ -97,7 +97,7 @@ Partial Public Class Form7
             ' MessageBox.Show returns DialogResult, and 2 is Cancel. By the time Click runs, the
             ' checkbox has already toggled itself, so flipping it back leaves the storage choice
             ' as it was before the click.
-            If MyValue = 2 Then
+            If MyValue = DialogResult.Cancel Then
                 If CheckBox4.Checked = True Then
                     CheckBox4.Checked = False
                 Else
@@ -130,7 +130,7 @@ Partial Public Class Form7
             Else
                 MyValue = MessageBox.Show("Changing location path when the project is being editing may cause unexpected troubles. It is recommended to perform such action for a new, unsaved project." & vbCr & "Would you like to continue?", "Changing location path of the Projects", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
             End If
-            If MyValue = 2 Then
+            If MyValue = DialogResult.Cancel Then
                 If CheckBox3.Checked = True Then
                     CheckBox3.Checked = False
                 Else
@@ -340,7 +340,7 @@ L0:
         Else
             MyValue = MessageBox.Show("Would you like to delete selected row?", "Row deleting", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
         End If
-        If MyValue = 2 Then
+        If MyValue = DialogResult.Cancel Then
             Exit Sub
         End If
         DataGridView1.Rows.Remove(DataGridView1.CurrentRow)
@@ -360,7 +360,7 @@ L0:
         Else
             MyValue = MessageBox.Show("Would you like to clear the lists?", "List clearing", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
         End If
-        If MyValue = 2 Then
+        If MyValue = DialogResult.Cancel Then
             Exit Sub
         End If
         ' Lists are cleared only when Elements.txt exists. Without it, the grid and Main.ListBox1
