@@ -72,7 +72,7 @@ err:
         If e.TabPageIndex = 0 AndAlso TreeView1.SelectedNode IsNot Nothing Then
             ' Both the English and Polish labels of the root node are checked, because the tree
             ' text follows the selected language.
-            If TreeView1.SelectedNode.Text.ToString = "All attachments" Or TreeView1.SelectedNode.Text.ToString = "Wszystkie załączniki" Then
+            If TreeView1.SelectedNode.Text = "All attachments" Or TreeView1.SelectedNode.Text = "Wszystkie załączniki" Then
                 Label2.Enabled = False
             End If
         End If
@@ -96,14 +96,14 @@ err:
 
         ' Form6 and Form7 are looked up by name among the open forms. If either is closed, the
         ' first access fails and the error is only logged.
-        Dim Form5 As Form6
-        Form5 = Application.OpenForms().Item("Form6")
+        Dim Form6 As Form6
+        Form6 = Application.OpenForms().Item("Form6")
 
         Dim Form7 As Form7
         Form7 = Application.OpenForms().Item("Form7")
 
         ' Check for MSA number. If there is no number exit
-        If Form5.TextBox1.Text = "" Then Exit Sub
+        If Form6.TextBox1.Text = "" Then Exit Sub
 
         DataGridView2.Rows.Clear()
 
@@ -115,57 +115,57 @@ err:
             If Not Directory.Exists(Application.StartupPath + "\Attachments") Then
                 MkDir(Application.StartupPath + "\Attachments")
             End If
-            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text) Then
-                MkDir(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text)
+            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text) Then
+                MkDir(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text)
             End If
-            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\General") Then
-                MkDir(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\General")
+            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\General") Then
+                MkDir(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\General")
             End If
-            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\Instructions") Then
-                MkDir(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Instructions")
+            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\Instructions") Then
+                MkDir(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\Instructions")
             End If
-            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\MSA reports") Then
-                MkDir(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\MSA reports")
+            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\MSA reports") Then
+                MkDir(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\MSA reports")
             End If
-            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\Qualification reports") Then
-                MkDir(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Qualification reports")
+            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\Qualification reports") Then
+                MkDir(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\Qualification reports")
             End If
-            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\Quality Alerts") Then
-                MkDir(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Quality Alerts")
+            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\Quality Alerts") Then
+                MkDir(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\Quality Alerts")
             End If
-            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\Annual Revalidation") Then
-                MkDir(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Annual Revalidation")
+            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\Annual Revalidation") Then
+                MkDir(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\Annual Revalidation")
             End If
-            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\Calibration reports") Then
-                MkDir(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Calibration reports")
+            If Not Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\Calibration reports") Then
+                MkDir(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\Calibration reports")
             End If
         Else
             If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments") Then
                 MkDir(Form7.TextBox1.Text + "\Attachments")
             End If
-            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text) Then
-                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text)
+            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text) Then
+                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text)
             End If
-            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\General") Then
-                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\General")
+            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\General") Then
+                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\General")
             End If
-            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\Instructions") Then
-                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Instructions")
+            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\Instructions") Then
+                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\Instructions")
             End If
-            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\MSA reports") Then
-                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\MSA reports")
+            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\MSA reports") Then
+                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\MSA reports")
             End If
-            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\Qualification reports") Then
-                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Qualification reports")
+            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\Qualification reports") Then
+                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\Qualification reports")
             End If
-            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\Quality Alerts") Then
-                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Quality Alerts")
+            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\Quality Alerts") Then
+                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\Quality Alerts")
             End If
-            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\Annual Revalidation") Then
-                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Annual Revalidation")
+            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\Annual Revalidation") Then
+                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\Annual Revalidation")
             End If
-            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\Calibration reports") Then
-                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text.ToString + "\Calibration reports")
+            If Not Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\Calibration reports") Then
+                MkDir(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\Calibration reports")
             End If
         End If
         
@@ -193,7 +193,7 @@ err:
 
         ' define category
 
-        Select Case TreeView1.SelectedNode.Text.ToString
+        Select Case TreeView1.SelectedNode.Text
             Case "Instructions", "Instrukcje"
                 txti = "Instructions"
             Case "MSA reports", "Raporty MSA"
@@ -216,17 +216,17 @@ err:
 
         If Form7.CheckBox3.Checked = True Then
             ' load attachments from default directory 
-            If Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\" + txti) = True Then
-                Dim di As New IO.DirectoryInfo(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\" + txti)
+            If Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\" + txti) = True Then
+                Dim di As New IO.DirectoryInfo(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\" + txti)
                 Dim aryFi As IO.FileInfo() = di.GetFiles()
                 Dim fi As IO.FileInfo
 
                 For Each fi In aryFi
 
                     ' A file name with no space is all prefix.
-                    LW = InStr(fi.Name.ToString, " ")
-                    If LW = 0 Then LW = Len(fi.Name.ToString) + 1
-                    txtf = Mid(fi.Name.ToString, 1, LW - 1)
+                    LW = InStr(fi.Name, " ")
+                    If LW = 0 Then LW = Len(fi.Name) + 1
+                    txtf = Mid(fi.Name, 1, LW - 1)
 
                     ' Only files whose name prefix equals the prefix of Label2 are shown in a
                     ' single-category view.
@@ -234,26 +234,26 @@ err:
                         ' Column order: 0 blank, 1 file name, 2 open caption, 3 creation time, 4
                         ' category (blank here), 5 remove caption, 6 full path. Other code reading
                         ' these cells depends on this order.
-                        Dim rowAdded_Index As Integer = DataGridView2.Rows.Add("", fi.Name.ToString, rem2, fi.CreationTime, "", rem1, Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\" + txti + "\" + fi.Name)
+                        DataGridView2.Rows.Add("", fi.Name, rem2, fi.CreationTime, "", rem1, Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\" + txti + "\" + fi.Name)
                         DataGridView2.Rows(0).Cells(5).Selected = True
                     End If
                 Next
             End If
         Else
             ' load attahcments from custom directory 
-            If Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\" + txti) = True Then
-                Dim di As New IO.DirectoryInfo(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\" + txti)
+            If Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\" + txti) = True Then
+                Dim di As New IO.DirectoryInfo(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\" + txti)
                 Dim aryFi As IO.FileInfo() = di.GetFiles()
                 Dim fi As IO.FileInfo
 
                 For Each fi In aryFi
 
-                    LW = InStr(fi.Name.ToString, " ")
-                    If LW = 0 Then LW = Len(fi.Name.ToString) + 1
-                    txtf = Mid(fi.Name.ToString, 1, LW - 1)
+                    LW = InStr(fi.Name, " ")
+                    If LW = 0 Then LW = Len(fi.Name) + 1
+                    txtf = Mid(fi.Name, 1, LW - 1)
 
                     If txt = txtf Then
-                        Dim rowAdded_Index As Integer = DataGridView2.Rows.Add("", fi.Name.ToString, rem2, fi.CreationTime, "", rem1, Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\" + txti + "\" + fi.Name)
+                        DataGridView2.Rows.Add("", fi.Name, rem2, fi.CreationTime, "", rem1, Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\" + txti + "\" + fi.Name)
                         DataGridView2.Rows(0).Cells(5).Selected = True
                     End If
                 Next
@@ -276,8 +276,8 @@ err:
         Dim Form3 As Form3
         ' Form3 must be open. Its grid supplies the known owner keys in column 0.
         Form3 = Application.OpenForms().Item("Form3")
-        Dim Form5 As Form6
-        Form5 = Application.OpenForms().Item("Form6")
+        Dim Form6 As Form6
+        Form6 = Application.OpenForms().Item("Form6")
 
         Dim Form7 As Form7
         Form7 = Application.OpenForms().Item("Form7")
@@ -302,8 +302,8 @@ err:
         For Each cat As String In txts
             ' load attachments from default directory 
             If Form7.CheckBox3.Checked = True Then
-                If Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\" + cat.ToString) = True Then
-                    Dim di As New IO.DirectoryInfo(Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\" + cat.ToString)
+                If Directory.Exists(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\" + cat) = True Then
+                    Dim di As New IO.DirectoryInfo(Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\" + cat)
                     Dim aryFi As IO.FileInfo() = di.GetFiles()
                     Dim fi As IO.FileInfo
 
@@ -311,20 +311,20 @@ err:
 
                         ' The category column is filled here so rows from different folders can be
                         ' told apart.
-                        Dim rowAdded_Index As Integer = DataGridView2.Rows.Add("", fi.Name.ToString, rem2, fi.CreationTime, cat.ToString, rem1, Application.StartupPath + "\Attachments" + "\" + Form5.TextBox1.Text + "\" + cat + "\" + fi.Name)
+                        DataGridView2.Rows.Add("", fi.Name, rem2, fi.CreationTime, cat, rem1, Application.StartupPath + "\Attachments" + "\" + Form6.TextBox1.Text + "\" + cat + "\" + fi.Name)
                         DataGridView2.Rows(0).Cells(5).Selected = True
                     Next
                 End If
             Else
                 ' load attahcments from custom directory 
-                If Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\" + cat.ToString) = True Then
-                    Dim di As New IO.DirectoryInfo(Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\" + cat.ToString)
+                If Directory.Exists(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\" + cat) = True Then
+                    Dim di As New IO.DirectoryInfo(Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\" + cat)
                     Dim aryFi As IO.FileInfo() = di.GetFiles()
                     Dim fi As IO.FileInfo
 
                     For Each fi In aryFi
 
-                        Dim rowAdded_Index As Integer = DataGridView2.Rows.Add("", fi.Name.ToString, rem2, fi.CreationTime, cat.ToString, rem1, Form7.TextBox1.Text + "\Attachments" + "\" + Form5.TextBox1.Text + "\" + cat + "\" + fi.Name)
+                        DataGridView2.Rows.Add("", fi.Name, rem2, fi.CreationTime, cat, rem1, Form7.TextBox1.Text + "\Attachments" + "\" + Form6.TextBox1.Text + "\" + cat + "\" + fi.Name)
                         DataGridView2.Rows(0).Cells(5).Selected = True
                     Next
                 End If
